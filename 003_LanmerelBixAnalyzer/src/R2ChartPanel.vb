@@ -265,10 +265,10 @@ Public Class R2ChartPanel
         Select Case (e.Button.Tag)
             Case "ChartSave"
                 If ChartSaveBmpDialog.ShowDialog() = DialogResult.OK Then
-                    Chart3D.DrawToFile(ChartSaveBmpDialog.FileName, CybeTix.FormatConstants.CHART3DFORMAT_BMP)
+                    Chart3D.DrawToFile(ChartSaveBmpDialog.FileName, CybeTix.FormatConstants.oc3dFormatBitmap)
                 End If
             Case "ChartCopy"
-                Chart3D.CopyToClipboard(CybeTix.FormatConstants.CHART3DFORMAT_BMP)
+                Chart3D.CopyToClipboard(CybeTix.FormatConstants.oc3dFormatBitmap)
             Case "ChartRotate"
 
                 Me._mouseType = MouseType.ROTATE
@@ -316,22 +316,22 @@ Public Class R2ChartPanel
 
     Private Sub ChartSaveItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartSaveItem1.Click
         If ChartSaveBmpDialog.ShowDialog() = DialogResult.OK Then
-            Chart3D.DrawToFile(ChartSaveBmpDialog.FileName, CybeTix.FormatConstants.CHART3DFORMAT_BMP)
+            Chart3D.DrawToFile(ChartSaveBmpDialog.FileName, CybeTix.FormatConstants.oc3dFormatBitmap)
         End If
     End Sub
 
     Private Sub ChartSaveItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartSaveItem2.Click
         If ChartSaveEmfDialog.ShowDialog() = DialogResult.OK Then
-            Chart3D.DrawToFile(ChartSaveEmfDialog.FileName, CybeTix.FormatConstants.CHART3DFORMAT_EMF)
+            Chart3D.DrawToFile(ChartSaveEmfDialog.FileName, CybeTix.FormatConstants.oc3dFormatEnhMetafile)
         End If
     End Sub
 
     Private Sub ChartCopyItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartCopyItem1.Click
-        Chart3D.CopyToClipboard(CybeTix.FormatConstants.CHART3DFORMAT_BMP)
+        Chart3D.CopyToClipboard(CybeTix.FormatConstants.oc3dFormatBitmap)
     End Sub
 
     Private Sub ChartCopyItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ChartCopyItem2.Click
-        Chart3D.CopyToClipboard(CybeTix.FormatConstants.CHART3DFORMAT_EMF)
+        Chart3D.CopyToClipboard(CybeTix.FormatConstants.oc3dFormatEnhMetafile)
     End Sub
 
     Private Sub Chart3D_MouseDownEvent(ByVal sender As System.Object, ByVal e As AxCybeTix._DChart3DEvents_MouseDownEvent) Handles Chart3D.MouseDownEvent

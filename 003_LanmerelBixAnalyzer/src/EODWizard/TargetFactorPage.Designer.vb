@@ -21,11 +21,11 @@ Partial Class TargetFactorPage
     'コード エディタを使って変更しないでください。
     Friend WithEvents Label1 As System.Windows.Forms.Label
     Private WithEvents dataItemComboBox As System.Windows.Forms.ComboBox
-    Private WithEvents DataArrayChartPanel1 As Lanmerel.BixAnalyzer.EODWizard.DataArrayChartPanel
+    Private WithEvents DataArrayChartPanel1 As Lanmerel.BixAnalyzer.DataArrayChartPanel
     <System.Diagnostics.DebuggerStepThrough()> Private Sub InitializeComponent()
         Me.dataItemComboBox = New System.Windows.Forms.ComboBox
         Me.Label1 = New System.Windows.Forms.Label
-        Me.DataArrayChartPanel1 = New Lanmerel.BixAnalyzer.EODWizard.DataArrayChartPanel
+        Me.DataArrayChartPanel1 = New Lanmerel.BixAnalyzer.DataArrayChartPanel
         Me.SuspendLayout()
         '
         'dataItemComboBox

@@ -74,10 +74,10 @@ Namespace StepwizeWizard
                 output(j) = Me.AnalyzedData.TargetFactor.MaxR2Average.Item(j)
             Next j
             ' Indices run from 1, so row 0 and column 0 of x are left unused; each row is one
-            ' observation and each column one non-target factor.
+            ' observation, each column one non-target factor and the last column the target.
             ReDim x(Tate, Yoko)
 
-            Dim targets As New Collections.ArrayList
+            Dim targets As New System.Collections.ArrayList
             Dim VL As Object = Me.AnalyzedData.TargetFactor.Index
             Dim n As Integer
             For n = 0 To allFact.Count - 1
@@ -97,10 +97,11 @@ Namespace StepwizeWizard
                 For j = 0 To Yoko - 1
                     x(idx + 1, j + 1) = fctrs(j).MaxR2Average.Item(idx)
                 Next
+                x(idx + 1, Yoko + 1) = output(idx)
             Next idx
 
 
-            NV = Yoko
+            NV = Yoko + 1
             NC = Tate
             ReDim AVERAGE(NV)
             ReDim VARIANCE(NV)
@@ -142,7 +143,7 @@ Namespace StepwizeWizard
 
             Dim fctrscol As New FactorCollection
             Dim tmp As Object
-            For For1 = 0 To CShort(NSTEP - 1)
+            For For1 = 0 To CShort(MXX - 1)
                 If NumberX(For1) <> "" Then
                     ' NumberX holds 1-based column numbers as text, so 1 is subtracted to index
                     ' fctrs.

@@ -63,7 +63,7 @@ Public Class DataArray
 #End Region
 
 #Region "Value property"
-    Default Public Property Value(ByVal index As Integer) As Double
+    Default Public Property Item(ByVal index As Integer) As Double
         Get
             If dataExistences(index) Or Not Double.IsNaN(values(index)) Then
                 Return values(index)

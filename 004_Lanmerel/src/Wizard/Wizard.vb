@@ -138,7 +138,7 @@ Public MustInherit Class Wizard
     Private _needsProgressMonitor As Boolean = False
     Private _windowTitle As String = Nothing
 
-    Public Property WindowTitle() As String
+    Public Property WindowTitle() As String Implements IWizard.WindowTitle
         Get
             Return _windowTitle
         End Get

@@ -27,13 +27,8 @@ Namespace Wizard
             Me.finishButton.Tag = Lanmerel.Dialog.IDialogConstants.ButtonType.TYPE_FINISH
             Me.cancelButton2.Tag = Lanmerel.Dialog.IDialogConstants.ButtonType.TYPE_CANCEL
 
-            '  Initialize the wizard after control creation.
-            wizard.AddPages()
-
-            ' Show the starting page.
-            ShowStartingPage()
-
             '　イメージリソースの読み込み
+            ' Loaded before the starting page is shown, so that its message gets its icon too.
             Dim resource As IO.Stream
             Dim executingAssembly As Assembly
             executingAssembly = Assembly.GetExecutingAssembly()
@@ -44,6 +39,12 @@ Namespace Wizard
             informationMessageImage = New Bitmap(resource)
             resource = executingAssembly.GetManifestResourceStream("message_warning.gif")
             warningMessageImage = New Bitmap(resource)
+
+            '  Initialize the wizard after control creation.
+            wizard.AddPages()
+
+            ' Show the starting page.
+            ShowStartingPage()
         End Sub
 
         ''' <summary>

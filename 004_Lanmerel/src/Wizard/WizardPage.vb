@@ -117,12 +117,14 @@ Namespace Wizard
 			Me.SetMessage(newMessage, Lanmerel.Wizard.MessageType.TYPE_NONE)
 		End Sub
 
-		Private _name As String
-		' the unique name for this page
-		Public ReadOnly Property Name() As String Implements Lanmerel.Wizard.IWizardPage.Name
+		' the unique name for this page; it is the control's Name, which the designer sets.
+		Public Shadows Property Name() As String Implements Lanmerel.Wizard.IWizardPage.Name
 			Get
-				Return _name
+				Return MyBase.Name
 			End Get
+			Set(ByVal Value As String)
+				MyBase.Name = Value
+			End Set
 		End Property
 
 		' the next page to display. will definitely be called after

@@ -10,7 +10,7 @@ Namespace Bixpp.Schema20
     ''' 83行目の<see cref="Bix_pp.SubDivision"/>は、99行目あたりで定義されている。<br/>
     ''' </remarks>
     <Serializable(), XmlRoot("Producer", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=False)> _
-  Public Class Producer
+  Partial Public Class Producer
 
 
 #Region "プロパティ"
@@ -174,12 +174,18 @@ Namespace Bixpp.Schema20
 
             ' Fields are tested instead of properties so that walking the tree never creates empty
             ' children. Each child receives this Producer as its parent, in the order Link,
-            ' SubDivision, Brand.
+            ' SubDivision, Brand, then GISinformation, Image, Sound (declared in Producer.2.vb).
             If Not __Link Is Nothing Then __Link.DepthFirstTraversal(Me, context)
 
             If Not __SubDivision Is Nothing Then __SubDivision.DepthFirstTraversal(Me, context)
 
             If Not __Brand Is Nothing Then __Brand.DepthFirstTraversal(Me, context)
+
+            If Not __GISinformation Is Nothing Then __GISinformation.DepthFirstTraversal(Me, context)
+
+            If Not __Image Is Nothing Then __Image.DepthFirstTraversal(Me, context)
+
+            If Not __Sound Is Nothing Then __Sound.DepthFirstTraversal(Me, context)
 
         End Sub
 #End Region
