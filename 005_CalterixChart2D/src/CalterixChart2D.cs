@@ -283,6 +283,60 @@ namespace CalterixChart2D {
         [DispId(-552)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void AboutBox();
+
+        /// <summary>
+        /// The properties AxChart2D wraps, with the DispIds the wrapper gives them.
+        /// </summary>
+        [DispId(1)]
+        Title Header { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(2)]
+        Title Footer { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(3)]
+        Legend Legend { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(4)]
+        Border Border { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(5)]
+        Interior Interior { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(6)]
+        bool IsBatched { get; set; }
+
+        [DispId(7)]
+        bool IsDoubleBuffered { get; set; }
+
+        [DispId(8)]
+        ChartArea ChartArea { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(9)]
+        ChartGroupCollection ChartGroups { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(10)]
+        ChartLabelCollection ChartLabels { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(11)]
+        int ErrorOffset { get; set; }
+
+        [DispId(12)]
+        ActionMapCollection ActionMaps { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(-515)]
+        int hWnd { get; set; }
+
+        [DispId(13)]
+        bool AllowUserChanges { get; set; }
+
+        [DispId(21)]
+        IDataCursor DataSource { [return: MarshalAs(UnmanagedType.Interface)] get; [param: MarshalAs(UnmanagedType.Interface)] set; }
+
+        [DispId(24)]
+        object ChartDispatch { [return: MarshalAs(UnmanagedType.IDispatch)] get; }
+
+        [DispId(25)]
+        string DataPath { [return: MarshalAs(UnmanagedType.BStr)] get; [param: MarshalAs(UnmanagedType.BStr)] set; }
     }
     
     /// <summary>

@@ -20,5 +20,8 @@ namespace CalterixChart2D
 		[TypeLibFunc(TypeLibFuncFlags.FHidden)]
 		[return: MarshalAs(UnmanagedType.Interface)]
 		public virtual extern ChartGroup get__Item([MarshalAs(UnmanagedType.Struct)] Object /* VARIANT */ Index);
+
+		[DispId(0)]
+		public virtual extern ChartGroup this[[MarshalAs(UnmanagedType.Struct)] Object /* VARIANT */ Index] { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)] [return: MarshalAs(UnmanagedType.Interface)] get; }
 	}
 }

@@ -23,5 +23,10 @@ namespace CalterixChart2D
         [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [DispId(0)]
         ChartGroup get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
+        /// <summary>
+        /// The same item as a default indexer, so VB's ChartGroups(1) finds a default property.
+        /// </summary>
+        [DispId(0)]
+        ChartGroup this[[MarshalAs(UnmanagedType.Struct)] object Index] { get; }
     }
 }

@@ -69,39 +69,39 @@ namespace CalterixChart2D
         void ZoomAxisModify(ref double XAxisMin, ref double XAxisMax, ref double YAxisMin, ref double YAxisMax, ref double Y2AxisMin, ref double Y2AxisMax, ref bool IsOK);
     }
     /// <summary>
-    /// Hidden, non-COM-visible delegates whose parameter lists and marshaling must stay identical
+    /// Non-COM-visible delegates whose parameter lists and marshaling must stay identical
     /// to the matching interface methods above.
     /// </summary>
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_ClickEventHandler();
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_DblClickEventHandler();
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_ErrorEventHandler(short Number, [MarshalAs(UnmanagedType.BStr)] ref string Description, [MarshalAs(UnmanagedType.Error)] int Scode, [MarshalAs(UnmanagedType.BStr)] string Source, [MarshalAs(UnmanagedType.BStr)] string HelpFile, int HelpContext, ref bool CancelDisplay);
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_KeyDownEventHandler(ref short KeyCode, short Shift);
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_KeyPressEventHandler(ref short KeyAscii);
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_KeyUpEventHandler(ref short KeyCode, short Shift);
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_ModifyEndEventHandler();
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_ModifyStartEventHandler(ref bool IsOK);
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_MouseDownEventHandler(short Button, short Shift, [ComAliasName("StdType.OLE_XPOS_PIXELS")] int x, [ComAliasName("StdType.OLE_YPOS_PIXELS")] int y);
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_MouseMoveEventHandler(short Button, short Shift, [ComAliasName("StdType.OLE_XPOS_PIXELS")] int x, [ComAliasName("StdType.OLE_YPOS_PIXELS")] int y);
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_MouseUpEventHandler(short Button, short Shift, [ComAliasName("StdType.OLE_XPOS_PIXELS")] int x, [ComAliasName("StdType.OLE_YPOS_PIXELS")] int y);
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_PlotAreaModifyEventHandler(bool IsReset, ref int Left, ref int Right, ref int Top, ref int Bottom, ref bool IsOK);
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_RepaintEventHandler([ComAliasName("StdType.OLE_HANDLE")] int Hdc, int Left, int Top, int Width, int Height);
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_ResizeEventHandler(int Width, int Height);
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_View3DModifyEventHandler(ref int Rotation, ref int Elevation, ref bool IsOK);
-    [TypeLibType(TypeLibTypeFlags.FHidden), ComVisible(false)]
+    [ComVisible(false)]
     public delegate void _DChart2DEvents_ZoomAxisModifyEventHandler(ref double XAxisMin, ref double XAxisMax, ref double YAxisMin, ref double YAxisMax, ref double Y2AxisMin, ref double Y2AxisMax, ref bool IsOK);
 }

@@ -24,5 +24,12 @@ namespace CybeTix
         oc3dActionRotateZAxis = 102,
         oc3dActionRotateEye = 103,
         oc3dActionRotateFree = 104,
+        /// <summary>
+        /// Mouse events handed to CallAction; the chart looks them up in its action maps by
+        /// message and button. The numbers are free ones, not taken from a type library.
+        /// </summary>
+        CHART3DACTION_MOUSEDOWN = 200,
+        CHART3DACTION_MOUSEUP = 201,
+        CHART3DACTION_MOUSEMOVE = 202,
     }
 }

@@ -53,5 +53,13 @@ namespace CybeTix
         public virtual extern bool SaveImageAsPng([MarshalAs(UnmanagedType.BStr)] string FileName, bool Interlace);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall), DispId(-552)]
         public virtual extern void AboutBox();
+        [DispId(6)]
+        public virtual extern bool IsBatched { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] get; [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] set; }
+        [DispId(8)]
+        public virtual extern ChartArea ChartArea { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        [DispId(9)]
+        public virtual extern ChartGroupCollection ChartGroups { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
+        [DispId(12)]
+        public virtual extern ActionMapCollection ActionMaps { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 }

@@ -12,5 +12,7 @@ namespace CybeTix
         /// </summary>
         [SpecialName, TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)][return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern ChartGroup get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
+        [DispId(0)]
+        public virtual extern ChartGroup this[[MarshalAs(UnmanagedType.Struct)] object Index] { [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall)] [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 }

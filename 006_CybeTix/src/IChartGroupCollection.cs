@@ -17,5 +17,10 @@ namespace CybeTix
         [SpecialName, TypeLibFunc((short)0x40), DispId(0), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [return: MarshalAs(UnmanagedType.Interface)]
         ChartGroup get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
+        /// <summary>
+        /// The same item as a default indexer, so VB's ChartGroups(1) finds a default property.
+        /// </summary>
+        [DispId(0)]
+        ChartGroup this[[MarshalAs(UnmanagedType.Struct)] object Index] { [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 }

@@ -400,6 +400,22 @@ namespace CybeTix
 
         [DispId(-552)]
         void AboutBox();
+
+        /// <summary>
+        /// The properties R2ChartPanel reaches through AxChart3D. No type library gives their
+        /// DispIds here; they take the numbers the 2D chart uses for the same names.
+        /// </summary>
+        [DispId(6)]
+        bool IsBatched { get; set; }
+
+        [DispId(8)]
+        ChartArea ChartArea { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(9)]
+        ChartGroupCollection ChartGroups { [return: MarshalAs(UnmanagedType.Interface)] get; }
+
+        [DispId(12)]
+        ActionMapCollection ActionMaps { [return: MarshalAs(UnmanagedType.Interface)] get; }
     }
 
     [ComImport()]

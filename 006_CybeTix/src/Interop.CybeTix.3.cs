@@ -103,15 +103,13 @@ namespace CybeTix
     }
     
     /// <summary>
-    /// TypeLibType 0x10 marks each handler as hidden; ComVisible false keeps these delegates from
+    /// ComVisible false keeps these delegates from
     /// being exported back to COM.
     /// </summary>
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_ClickEventHandler();
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_DblClickEventHandler();
     
     /// <summary>
@@ -120,54 +118,41 @@ namespace CybeTix
     /// control.
     /// </summary>
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_ErrorEventHandler(short Number, [MarshalAs(UnmanagedType.BStr)] ref string Description, [MarshalAs(UnmanagedType.Error)] int Scode, [MarshalAs(UnmanagedType.BStr)] string Source, [MarshalAs(UnmanagedType.BStr)] string HelpFile, int HelpContext, ref bool CancelDisplay);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_KeyDownEventHandler(ref short KeyCode, short Shift);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_KeyPressEventHandler(ref short KeyAscii);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_KeyUpEventHandler(ref short KeyCode, short Shift);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_MouseDownEventHandler(short Button, short Shift, [ComAliasName("StdType.OLE_XPOS_PIXELS")] int x, [ComAliasName("StdType.OLE_YPOS_PIXELS")] int y);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_MouseMoveEventHandler(short Button, short Shift, [ComAliasName("StdType.OLE_XPOS_PIXELS")] int x, [ComAliasName("StdType.OLE_YPOS_PIXELS")] int y);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_MouseUpEventHandler(short Button, short Shift, [ComAliasName("StdType.OLE_XPOS_PIXELS")] int x, [ComAliasName("StdType.OLE_YPOS_PIXELS")] int y);
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_ModifyEndEventHandler();
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_ModifyStartEventHandler(ref bool IsOK);
     
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_View3DModifyEventHandler(ref double XRotation, ref double YRotation, ref double ZRotation, ref bool IsOK);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_ViewportModifyEventHandler(ref double ScaleFactor, ref double HorizontalShift, ref double VerticalShift, ref bool IsOK);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_ResizeEventHandler(int Width, int Height);
 
     [ComVisibleAttribute(false)]
-    [TypeLibTypeAttribute((short)0x10)]
     public delegate void _DChart3DEvents_RepaintEventHandler([ComAliasName("StdType.OLE_HANDLE")] int Hdc, int Left, int Top, int Width, int Height);
 }

@@ -1,0 +1,45 @@
+Imports Lanmerel.BixAnalyzer
+Imports Lanmerel.Bixpp
+Imports Lanmerel.Bixpp.Schema20
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+Public Class PeriodSearchTests
+    ''' <summary>Factors built from the test file as EODWizard2 builds them: Target(t) = mean of Rain(t-4), Rain(t-3).</summary>
+    Friend Shared Function LoadFactors() As AnalyzedData
+        Dim data As New AnalyzedData()
+        data.BIX_pp = New BixppOpener().Open(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "factors.bixpp.xml"))
+        data.AllFactor = New FactorCollection()
+        For Each item As DataItem In data.BIX_pp.RecordingDefinition.DataItemCollection
+            data.AllFactor.Add(New Factor(data.BIX_pp, item))
+        Next
+        Return data
+    End Function
+
+    Friend Shared Function RunEod(ByVal data As AnalyzedData) As AnalyzedData
+        data.TargetFactor = data.AllFactor.GetFactorByIndex(1)
+        data.MaxReturnDays = 6
+        data.MaxAverageTerm = 6
+        Dim finished As AnalyzedData = Nothing
+        Dim executor As AnalyzeExecutor = New EODWizard.EODExecutor(data)
+        AddHandler executor.AnalyzeFinished, Sub(sender, e) finished = e.AnalyzedData
+        executor.Execute()
+        Return finished
+    End Function
+
+    <Fact>
+    Public Sub FindsTheLagAndTermOfAMovingAverageWithItsSign()
+        Dim result As AnalyzedData = RunEod(LoadFactors())
+
+        Assert.NotNull(result)
+        Dim rain As Factor = result.AllFactor.GetFactorByIndex(2)
+        Dim shade As Factor = result.AllFactor.GetFactorByIndex(3)
+        Assert.Equal(New Integer() {3, 2, 3, 2}, New Integer() {rain.ReturnDays, rain.AverageTerm, shade.ReturnDays, shade.AverageTerm})
+        Assert.True(rain.MaxR2 > 0.9999 And shade.MaxR2 > 0.9999)
+        Assert.True(rain.IsPositiveCorrelation)
+        Assert.False(shade.IsPositiveCorrelation)
+        Assert.Equal(-1.0, shade.RMatrix(3, 1), 6)
+        Assert.True(result.AllFactor.GetFactorByIndex(4).MaxR2 < 0.5)
+        Assert.Equal(New Integer() {0, 1}, New Integer() {result.TargetFactor.ReturnDays, result.TargetFactor.AverageTerm})
+    End Sub
+End Class
