@@ -14,10 +14,8 @@ Public Class FactorSelectionTests
             data.AllFactor.Add(f)
         Next
         data.TargetFactor = data.AllFactor(0)
-        Dim executor As AnalyzeExecutor = New StepwizeWizard.StepwizeExecutor(data)
-        executor.Execute()
         Dim selected As New List(Of String)
-        For Each f As Factor In data.SelectedFactor
+        For Each f As Factor In PeriodSearchTests.Execute(New StepwizeWizard.StepwizeExecutor(data)).SelectedFactor
             selected.Add(f.Name)
         Next
         selected.Sort()

@@ -20,10 +20,19 @@ Public Class PeriodSearchTests
         data.TargetFactor = data.AllFactor.GetFactorByIndex(1)
         data.MaxReturnDays = 6
         data.MaxAverageTerm = 6
+        Return Execute(New EODWizard.EODExecutor(data))
+    End Function
+
+    ''' <summary>Runs the executor as the main form does; the result comes with AnalyzeFinished, which may follow the progress window's close.</summary>
+    Friend Shared Function Execute(ByVal executor As AnalyzeExecutor) As AnalyzedData
         Dim finished As AnalyzedData = Nothing
-        Dim executor As AnalyzeExecutor = New EODWizard.EODExecutor(data)
-        AddHandler executor.AnalyzeFinished, Sub(sender, e) finished = e.AnalyzedData
+        Dim done As New Threading.ManualResetEvent(False)
+        AddHandler executor.AnalyzeFinished, Sub(sender, e)
+                                                 finished = e.AnalyzedData
+                                                 done.Set()
+                                             End Sub
         executor.Execute()
+        done.WaitOne(30000)
         Return finished
     End Function
 
