@@ -1,4 +1,3 @@
-Imports System.ComponentModel
 Imports System.Xml.Serialization
 
 Namespace Bixpp.Schema20
@@ -7,34 +6,7 @@ Namespace Bixpp.Schema20
     ''' </summary>
     <Serializable(), XmlRoot("SubDivision", Namespace:="http://schema.example/BIX-pp/XMLSchema", IsNullable:=False)> _
     Public Class SubDivision
-        <XmlElement(ElementName:="Name", DataType:="string", IsNullable:=False), EditorBrowsable(EditorBrowsableState.Never)> Public __Name As String
-        <XmlElement(ElementName:="Comment", DataType:="string", IsNullable:=False), EditorBrowsable(EditorBrowsableState.Never)> Public __Comment As String
-
-        <XmlIgnore()> Public Property Name() As String
-            Get
-                Return __Name
-            End Get
-            Set(ByVal Value As String)
-                __Name = Value
-            End Set
-        End Property
-        <XmlIgnore()> Public Property Comment() As String
-            Get
-                Return __Comment
-            End Get
-            Set(ByVal Value As String)
-                __Comment = Value
-            End Set
-        End Property
-
-        ''' <summary>
-        ''' Name starts empty so its element is always written; Comment is left out until set.
-        ''' </summary>
         Public Sub New()
-            Name = String.Empty
-        End Sub
-
-        Public Sub MakeSchemaCompliant()
         End Sub
 
         Public Shared Event DepthFirstTraversalEvent As DepthFirstTraversalDelegate
