@@ -14,5 +14,9 @@ Public Class DataArrayTests
         Assert.False(copy.DataExisted(1))
         Assert.Equal(New Double() {1.5, Double.NaN, 3}, copy.ToArray())
         Assert.Equal(3.0, copy.Item(2))
+        Assert.True(Double.IsNaN(copy.Item(1)))
+
+        copy.SerializedString = ""
+        Assert.Equal(0, copy.Count)
     End Sub
 End Class

@@ -1,3 +1,4 @@
+Imports System.Reflection
 Imports System.Windows.Forms
 Imports Lanmerel.BixAnalyzer
 
@@ -16,5 +17,25 @@ Public Class MainFormTests
             Dim chart As Control = CType(Member(Member(form, "R2ChartPanel1"), "Chart3D"), Control)
             Assert.IsType(Of Stubs.ActiveX.Chart3DControl)(chart.Controls(0))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub AFailedOpenOrACancelledSaveKeepsTheUnsavedResult()
+        Dim data As AnalyzedData = PeriodSearchTests.RunEod(PeriodSearchTests.LoadFactors())
+        Dim form As New BixAnalyzerMainForm()
+        form.Show()
+        form.GetType().GetMethod("Executor_Finished", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {Nothing, New AnalyzeFinishedEventArgs(data)})
+        Application.DoEvents()
+
+        Using Answer(form, "No", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "not-bixpp.xml"), "OK")
+            CType(Member(form, "MenuItem2"), MenuItem).PerformClick()
+        End Using
+        Assert.Same(data, form.GetType().GetField("_analyzedData", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))
+
+        Using Answer(form, "Yes", "Cancel")
+            form.Close()
+        End Using
+        Assert.False(form.IsDisposed)
+        form.Dispose()
     End Sub
 End Class

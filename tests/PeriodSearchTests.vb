@@ -1,6 +1,7 @@
 Imports Lanmerel.BixAnalyzer
 Imports Lanmerel.Bixpp
 Imports Lanmerel.Bixpp.Schema20
+Imports Lanmerel.Collections
 
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
@@ -50,5 +51,31 @@ Public Class PeriodSearchTests
         Assert.Equal(-1.0, shade.RMatrix(3, 1), 6)
         Assert.True(result.AllFactor.GetFactorByIndex(4).MaxR2 < 0.5)
         Assert.Equal(New Integer() {0, 1}, New Integer() {result.TargetFactor.ReturnDays, result.TargetFactor.AverageTerm})
+    End Sub
+
+    <Fact>
+    Public Sub AConstantFactorDoesNotStopTheSearch()
+        Dim data As AnalyzedData = LoadFactors()
+        Dim noise As Factor = data.AllFactor.GetFactorByIndex(4)
+        noise.Record = New DataArray(Enumerable.Repeat(7.0, noise.Record.Count).ToArray())
+
+        Dim result As AnalyzedData
+        Using Answer(Nothing, "OK")
+            result = RunEod(data)
+        End Using
+
+        Assert.NotNull(result)
+        Assert.Equal(0.0, noise.MaxR2)
+        Assert.Equal(3, result.AllFactor.GetFactorByIndex(2).ReturnDays)
+    End Sub
+
+    <Fact>
+    Public Sub RecordsArePlacedByTheirDayWhateverTheirOrder()
+        Dim bixpp As BIX_pp = New BixppOpener().Open(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "sample.bixpp.xml"))
+        bixpp.RecordSet(0).Days = 3
+
+        Dim temperature As New Factor(bixpp, bixpp.RecordingDefinition.DataItemCollection(0))
+
+        Assert.Equal(New Double() {Double.NaN, 22.25, Double.NaN, 21.5}, temperature.Record.ToArray())
     End Sub
 End Class

@@ -32,5 +32,19 @@ Public Class PeriodSearchWizardTests
         Assert.Equal("Target", data.TargetFactor.Name)
         Assert.Equal(New Integer() {6, 5, 2}, New Integer() {data.MaxReturnDays, data.MaxAverageTerm, data.MinReturnDays})
         Assert.Equal(New Boolean() {False, False, True}, New Boolean() {data.AllFactor(1).UseCurrentDay, data.AllFactor(2).UseCurrentDay, data.AllFactor(3).UseCurrentDay})
+
+        ' Reopened: the stored periods come back, and a factor unchecked now loses same-day data.
+        Using form As New EODWizard2.EODWizard(data)
+            form.Show()
+            Application.DoEvents()
+            Dim wizard As Control = CType(Member(form, "Wizard"), Control)
+            FindButton(wizard, "Next >").PerformClick()
+            Assert.Equal(New Decimal() {6, 5, 2}, New Decimal() {CType(Member(form, "maxReturnUpDown"), NumericUpDown).Value, CType(Member(form, "maxTermUpDown"), NumericUpDown).Value, CType(Member(form, "minReturnUpDown"), NumericUpDown).Value})
+            FindButton(wizard, "Next >").PerformClick()
+            Dim sameDay As CheckedListBox = CType(Member(form, "currentDayListBox"), CheckedListBox)
+            sameDay.SetItemChecked(sameDay.Items.IndexOf(data.AllFactor.GetFactorByIndex(4)), False)
+            FindButton(wizard, "Finish").PerformClick()
+        End Using
+        Assert.False(data.AllFactor(3).UseCurrentDay)
     End Sub
 End Class

@@ -162,18 +162,18 @@ Public Class AnalyzedData
     End Property
 
     ''' <summary>
-    ''' XML form of TargetFactor. It is written only once _targetFactor is set, either by the
-    ''' TargetFactor setter or by a TargetFactor read. Otherwise the element is left out.
+    ''' XML form of TargetFactor. Reading TargetFactor here resolves an index loaded from XML, so
+    ''' a loaded target is written back. With no target the element is left out.
     ''' </summary>
     <XmlElement(ElementName:="TargetFactor")> _
     <EditorBrowsable(ComponentModel.EditorBrowsableState.Never)> _
     Public Property TargetFactorIndex() As TargetFactor
         Get
-            If _targetFactor Is Nothing Then
+            If TargetFactor Is Nothing Then
                 Return Nothing
             Else
                 Dim tf As New TargetFactor()
-                tf.Index = _targetFactor.Index
+                tf.Index = TargetFactor.Index
                 Return tf
             End If
         End Get
@@ -191,8 +191,9 @@ Public Class AnalyzedData
     <EditorBrowsable(ComponentModel.EditorBrowsableState.Advanced)> _
     Public Property SelectedFactorIndices() As Integer()
         Get
+            ' Until SelectedFactor is read, the indices loaded from XML are written back as they are.
             If _selectedFactor Is Nothing Then
-                Return Nothing
+                Return _selectedFactorIndices
             Else
                 Dim indices(_selectedFactor.Count - 1) As Integer
                 For i As Integer = 0 To indices.Length - 1

@@ -69,7 +69,7 @@ Public Class BixAnalyzerMainForm
             wizardDialog.Icon = New System.Drawing.Icon(stream)
         Catch ex As Exception
         Finally
-            stream.Close()
+            If Not stream Is Nothing Then stream.Close()
         End Try
         Return wizardDialog
     End Function
@@ -84,25 +84,30 @@ Public Class BixAnalyzerMainForm
                 Exit Sub
             ElseIf result = DialogResult.Yes Then
                 SaveAnalyzedData()
+                ' A cancelled or failed save keeps the unsaved result.
+                If Not _saved Then Exit Sub
             ElseIf result = DialogResult.No Then
             End If
         End If
 
         If Me.OpenBixppDialog.ShowDialog(Me) = DialogResult.OK Then
             Try
-                ' The old result is replaced before the file is read, so after a failed open
-                ' _analyzedData holds an object without BIX_pp.
-                _analyzedData = New AnalyzedData
-                _analyzedData.BIX_pp = _bixppOpener.Open(OpenBixppDialog.FileName)
+                ' The old result is replaced only after the file has been read, so a failed open
+                ' keeps it.
+                Dim data As New AnalyzedData
+                data.BIX_pp = _bixppOpener.Open(OpenBixppDialog.FileName)
+                _analyzedData = data
             Catch ex As System.InvalidOperationException
                 MessageBox.Show("選択されたファイルはBix-pp(version 2.0)形式ではありません。")
                 Console.WriteLine(ex)
                 Exit Sub
             Catch ex As System.NullReferenceException
                 Console.WriteLine(ex)
+                MessageBox.Show(ex.Message)
                 Exit Sub
             Catch ex As Exception
                 Console.WriteLine(ex)
+                MessageBox.Show(ex.Message)
                 Exit Sub
             End Try
             Try
@@ -124,6 +129,8 @@ Public Class BixAnalyzerMainForm
                 Exit Sub
             ElseIf result = DialogResult.Yes Then
                 SaveAnalyzedData()
+                ' A cancelled or failed save keeps the unsaved result.
+                If Not _saved Then Exit Sub
             ElseIf result = DialogResult.No Then
             End If
         End If
@@ -215,6 +222,8 @@ Public Class BixAnalyzerMainForm
             If _analyzedData.AllFactor(0).RMatrix Is Nothing Then
                 SelectedFactorsButton.Enabled = False
                 InformationPanel1.Enabled = True
+                ' The panel shows the target's name, so it gets data that has a target.
+                If Not _analyzedData.TargetFactor Is Nothing Then InformationPanel1.AnalyzedData = _analyzedData
                 R2ChartPanel1.Enabled = False
                 EodResultGridPanel1.Enabled = False
             Else
@@ -309,6 +318,8 @@ Public Class BixAnalyzerMainForm
                 Exit Sub
             ElseIf result = DialogResult.Yes Then
                 SaveAnalyzedData()
+                ' A cancelled or failed save keeps the form open with its unsaved result.
+                e.Cancel = Not _saved
             ElseIf result = DialogResult.No Then
             End If
         End If

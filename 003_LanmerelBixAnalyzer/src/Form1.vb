@@ -104,6 +104,7 @@ Partial Public Class Form1
         ' The opener is created here, before any click can reach Button1_Click. Label1 is updated
         ' by BixppOpened, not by Button1.
         AddHandler bixppOpener.BixppOpen, AddressOf BixppOpened
+        AddHandler TestEvent, AddressOf TestEventHandler
         Console.WriteLine(True)
 
     End Sub

@@ -84,12 +84,16 @@ namespace Stubs.ActiveX
             Rectangle plot = Rectangle.FromLTRB(bounds.Left + 60, bounds.Top + 15, bounds.Right - 20, bounds.Bottom - 45);
             if (plot.Width < 10 || plot.Height < 10)
                 return;
-            List<Series2D> series = groups.Group.Data.Series.Where(s => s.X.Count > 0).ToList();
+            // A NaN value, as a DataArray gives for a missing day, leaves its point out.
+            List<List<KeyValuePair<double, double>>> series = groups.Group.Data.Series
+                .Select(s => s.X.Select((x, p) => new KeyValuePair<double, double>(x, s.Y[p]))
+                    .Where(xy => !double.IsNaN(xy.Key) && !double.IsNaN(xy.Value)).ToList())
+                .Where(s => s.Count > 0).ToList();
             double xMin = 0, xMax = 1, yMin = 0, yMax = 1;
             if (series.Count > 0)
             {
-                xMin = series.Min(s => s.X.Min()); xMax = series.Max(s => s.X.Max());
-                yMin = series.Min(s => s.Y.Min()); yMax = series.Max(s => s.Y.Max());
+                xMin = series.Min(s => s.Min(xy => xy.Key)); xMax = series.Max(s => s.Max(xy => xy.Key));
+                yMin = series.Min(s => s.Min(xy => xy.Value)); yMax = series.Max(s => s.Max(xy => xy.Value));
             }
             if (xMax == xMin) { xMin -= 1; xMax += 1; }
             if (yMax == yMin) { yMin -= 1; yMax += 1; }
@@ -99,7 +103,7 @@ namespace Stubs.ActiveX
             g.DrawRectangle(Pens.Black, plot);
             for (int i = 0; i < series.Count; i++)
             {
-                PointF[] points = series[i].X.Select((x, p) => at(x, series[i].Y[p])).ToArray();
+                PointF[] points = series[i].Select(xy => at(xy.Key, xy.Value)).ToArray();
                 using (Pen pen = new Pen(SeriesColors[i % SeriesColors.Length], 2))
                 {
                     if (points.Length > 1)

@@ -14,15 +14,15 @@ Public Class AveragePeriodPage
         Me.parameter = e.WizardVisitor
         ' Limits are capped at one less than the first factor's record count.
         Dim count As Integer = parameter.AllFactor(0).Record.Count
-        ' Lowering Maximum clamps Value and raises ValueChanged, writing the clamped value into
-        ' parameter before it is read back.
-        Me.maxReturnUpDown.Maximum = count - 1
-        Me.maxTermUpDown.Maximum = count - 1
-        Me.minReturnUpDown.Maximum = count - 1
-
+        ' The stored values go in first. Lowering Maximum then clamps only a value above the
+        ' limit, and ValueChanged writes the clamped value into parameter.
         Me.maxReturnUpDown.Value = parameter.MaxReturnDays
         Me.maxTermUpDown.Value = parameter.MaxAverageTerm
         Me.minReturnUpDown.Value = parameter.MinReturnDays
+
+        Me.maxReturnUpDown.Maximum = count - 1
+        Me.maxTermUpDown.Maximum = count - 1
+        Me.minReturnUpDown.Maximum = count - 1
 
         ' Nothing clears the error and marks the page complete.
         Me.UpdateStatus(Nothing)

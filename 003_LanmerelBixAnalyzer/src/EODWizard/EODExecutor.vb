@@ -85,8 +85,8 @@ Public Class EODExecutor
                         End If
                     Next
                 Next
-                ' Zero r counts as positive.
-                If (rBank(cnt, lastReturnDaysArray(j), lastAveragePeriods(j) - 1) < 0.0) Then
+                ' Zero r counts as positive, as does a factor where no cell won (term still 0).
+                If (lastAveragePeriods(j) > 0 AndAlso rBank(cnt, lastReturnDaysArray(j), lastAveragePeriods(j) - 1) < 0.0) Then
                     isPositiveCorrelationArray(j) = "負"
                 Else
                     isPositiveCorrelationArray(j) = "正"
@@ -188,8 +188,8 @@ Public Class EODExecutor
     Private Function R2(ByVal avX() As Double, ByVal avY() As Double, ByVal E As Integer) As Double
         ' Returns signed Pearson r, not r²; E is the last index, so E + 1 pairs.
         Dim aveX, StV, aveY, StW, aveXY, Sub_Sum, Sum_Sum As Double, i As Integer
-        ' Two pairs return 1.0 whatever their direction.
-        If E = 1 Then Return 1.0
+        ' Two pairs give r = 1 or -1 by their direction, or 0 when either pair is flat.
+        If E = 1 Then Return Math.Sign((avX(1) - avX(0)) * (avY(1) - avY(0)))
         Sub_Sum = 0
         Sum_Sum = 0
         aveX = 0

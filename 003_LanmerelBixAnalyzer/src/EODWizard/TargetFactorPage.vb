@@ -55,17 +55,21 @@ Public Class TargetFactorPage
             Me.parameter.AllFactor = factorCollection
         End If
 
+        ' Kept before binding, because binding selects the first item and the handler overwrites
+        ' TargetFactor with it.
+        Dim target As Factor = Me.parameter.TargetFactor
         Me.dataItemComboBox.BeginUpdate()
         Dim itemCollection As ComboBox.ObjectCollection = Me.dataItemComboBox.Items
-        ' This removes the designer's placeholder item before binding.
-        itemCollection.Clear()
+        ' This removes the designer's placeholder item before the first binding; the items of a
+        ' bound combo box cannot be cleared.
+        If Me.dataItemComboBox.DataSource Is Nothing Then itemCollection.Clear()
         Me.dataItemComboBox.DataSource = Me.parameter.AllFactor
 
-        If Not Me.parameter.TargetFactor Is Nothing Then
+        If Not target Is Nothing Then
             For Each factor As Factor In Me.parameter.AllFactor
                 ' Factors are matched by Index rather than by reference to restore the earlier
                 ' choice.
-                If factor.Index = Me.parameter.TargetFactor.Index Then
+                If factor.Index = target.Index Then
                     Me.dataItemComboBox.SelectedItem = factor
                     Exit For
                 End If

@@ -61,9 +61,10 @@ Namespace EODWizard2
         .EndUpdate()
       End With
 
+      ' The maximum lag goes first, because each change sets the minimum's Maximum to it.
+      Me.maxReturnUpDown.Value = Me.AnalyzedData.MaxReturnDays
       Me.minReturnUpDown.Value = Me.AnalyzedData.MinReturnDays
       Me.maxTermUpDown.Value = Me.AnalyzedData.MaxAverageTerm
-      Me.maxReturnUpDown.Value = Me.AnalyzedData.MaxReturnDays
 
       ' The limit is the record count minus one (365 records allow up to 364). This needs
       ' AllFactor to hold at least one factor.
@@ -149,11 +150,11 @@ Namespace EODWizard2
 
         Dim MaxTermAddReturn As Integer
         ' This is where the averaging window ends. With 100 records, max lag 10 and max term 20,
-        ' it ends at -30. With only 25 records, it is clamped to -26.
+        ' it ends at -30. With only 25 records, it is clamped to -24.
         If Me.AnalyzedData.TargetFactor.Record.Count > Me.maxReturnUpDown.Value + Me.maxTermUpDown.Value Then
           MaxTermAddReturn = Decimal.ToInt32(-Me.maxReturnUpDown.Value - Me.maxTermUpDown.Value)
         Else
-          MaxTermAddReturn = -Me.AnalyzedData.TargetFactor.Record.Count - 1
+          MaxTermAddReturn = -(Me.AnalyzedData.TargetFactor.Record.Count - 1)
         End If
         Me.Chart2D.ChartGroups(1).Data.x(1, 2) = MaxTermAddReturn
 
@@ -200,8 +201,10 @@ Namespace EODWizard2
       Dim factors As New FactorCollection
       Dim factor As Factor
 
-      ' Only checked items are set to True. Unchecked factors keep their previous UseCurrentDay
-      ' value.
+      ' Every listed factor is cleared first, so that only the checked ones end up True.
+      For Each factor In Me.currentDayListBox.Items
+        factor.UseCurrentDay = False
+      Next
       For Each factor In Me.currentDayListBox.CheckedItems
         factors.Add(Me.AnalyzedData.AllFactor.GetFactorByIndex(factor.Index))
         factor.UseCurrentDay = True

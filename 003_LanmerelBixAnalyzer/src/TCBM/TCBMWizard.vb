@@ -38,7 +38,7 @@ Public Class TCBMWizard
         Dim cnt_t As Short = 1
         Dim cnt_d As Integer
         ' The infinities make the first compared value become both the max and the min.
-        For cnt_d = 0 To maxDataIndex - 1
+        For cnt_d = 0 To maxDataIndex
             maxVal(cnt_d) = Single.NegativeInfinity
             minVal(cnt_d) = Single.PositiveInfinity
             fixmesh(cnt_d) = 0
@@ -57,7 +57,7 @@ Public Class TCBMWizard
                 cnt_f = 0
             End If
         Next
-        For cnt = 0 To maxDataIndex - 1
+        For cnt = 0 To maxDataIndex
 
             ' Starts at column cnt+1, which is that factor's column. Adding maxDataIndex+1 here
             ' plus the For step of 1 gives a stride of ndat+1, one row. Example: with 2 factors,

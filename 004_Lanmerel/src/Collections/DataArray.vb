@@ -65,7 +65,7 @@ Public Class DataArray
 #Region "Value property"
     Default Public Property Item(ByVal index As Integer) As Double
         Get
-            If dataExistences(index) Or Not Double.IsNaN(values(index)) Then
+            If dataExistences(index) Then
                 Return values(index)
             Else
                 Return _missingDataValue
@@ -135,9 +135,9 @@ Public Class DataArray
             Return Join(values)
         End Get
         Set(ByVal Value As String)
-            ' Entries are separated by single spaces, and "*" leaves its slot missing. Example:
-            ' "1.5 * 3" gives Count 3 with slot 1 missing.
-            Dim stringarray() As String = Split(Value, " ")
+            ' Entries are separated by spaces, and "*" leaves its slot missing. Example:
+            ' "1.5 * 3" gives Count 3 with slot 1 missing; "" or Nothing gives Count 0.
+            Dim stringarray() As String = If(Value, "").Split(New Char() {" "c}, StringSplitOptions.RemoveEmptyEntries)
             Clear(stringarray.Length)
             For i As Integer = 0 To stringarray.Length - 1
                 If stringarray(i).Equals("*") Then

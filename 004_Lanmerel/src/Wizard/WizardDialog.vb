@@ -222,7 +222,7 @@ Namespace Wizard
             ' Do nothing if it hasn't, show the error if there is one
             ' and it isn't already showing, or show the normal message if
             ' the error message has been cleared.
-            If errorMessage Is Nothing And newErrorMessage Is Nothing Or errorMessage IsNot Nothing And errorMessage Like newErrorMessage Then
+            If errorMessage Is Nothing And newErrorMessage Is Nothing Or errorMessage IsNot Nothing And errorMessage = newErrorMessage Then
                 Return
             End If
             errorMessage = newErrorMessage
@@ -287,7 +287,7 @@ Namespace Wizard
         ''' </summary>
         Private Sub ShowMessage(ByVal newMessage As String, ByVal newImage As Image)
             ' Returns early when neither the text nor the image has changed.
-            If message Like newMessage And messageImage Is newImage Then Return
+            If message = newMessage And messageImage Is newImage Then Return
             message = newMessage
             If message Is Nothing Then
                 message = ""
@@ -386,10 +386,10 @@ Namespace Wizard
         End Sub
 
         Protected Overrides Sub CancelPressed()
-            ' CloseWizard closes the form only when the wizard's PerformCancel agrees. A refused
-            ' cancel keeps the wizard open.
-            Me.DialogResult = DialogResult.Cancel
-            CloseWizard()
+            ' CloseWizard closes the form only when the wizard's PerformCancel agrees, and only then
+            ' is the result set, because setting it closes a modal form. A refused cancel keeps the
+            ' wizard open.
+            If CloseWizard() Then Me.DialogResult = DialogResult.Cancel
         End Sub
 
         Protected Overridable Sub FinishPressed()

@@ -24,7 +24,7 @@ Namespace Wizard
 		Public Event NextFlipped As NextFlippedEventHandler
 
 		'' the wizard that we "belong to"
-		Private _wizard As Wizard
+		Private _wizard As IWizard
 
 		''-------------
 		''Implements IWizardPage
