@@ -1,7 +1,8 @@
 // Stands in for the 2D chart ActiveX control (coclass CalterixChart2D.Chart2DClass) that
 // AxCalterixChart2D.AxChart2D hosts. It keeps the points and axis titles the program sets
 // (ChartGroups(1).Data.NumPoints(s), .X(s, p), .Y(s, p), ChartArea.Axes(n).Title.Text) and draws
-// each series as a line. Members nothing calls throw NotSupportedException.
+// each series as a line, leaving out NaN points. Members nothing calls throw
+// NotSupportedException.
 using System;
 using System.Collections.Generic;
 using System.Drawing;
