@@ -2,7 +2,7 @@ Imports Lanmerel.Bixpp
 Imports Lanmerel.Bixpp.Schema20
 
 Public Class BixppOpenerTests
-    Private Shared Function DataFile(ByVal name As String) As String
+    Friend Shared Function DataFile(ByVal name As String) As String
         Return Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", name)
     End Function
 

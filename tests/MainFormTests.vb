@@ -27,7 +27,7 @@ Public Class MainFormTests
         form.GetType().GetMethod("Executor_Finished", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(form, New Object() {Nothing, New AnalyzeFinishedEventArgs(data)})
         Application.DoEvents()
 
-        Using Answer(form, "No", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "not-bixpp.xml"), "OK")
+        Using Answer(form, "No", BixppOpenerTests.DataFile("not-bixpp.xml"), "OK")
             CType(Member(form, "MenuItem2"), MenuItem).PerformClick()
         End Using
         Assert.Same(data, form.GetType().GetField("_analyzedData", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(form))

@@ -9,7 +9,7 @@ Public Class PeriodSearchTests
     ''' <summary>Factors built from the test file as EODWizard2 builds them: Target(t) = mean of Rain(t-4), Rain(t-3).</summary>
     Friend Shared Function LoadFactors() As AnalyzedData
         Dim data As New AnalyzedData()
-        data.BIX_pp = New BixppOpener().Open(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "factors.bixpp.xml"))
+        data.BIX_pp = New BixppOpener().Open(BixppOpenerTests.DataFile("factors.bixpp.xml"))
         data.AllFactor = New FactorCollection()
         For Each item As DataItem In data.BIX_pp.RecordingDefinition.DataItemCollection
             data.AllFactor.Add(New Factor(data.BIX_pp, item))
@@ -71,7 +71,7 @@ Public Class PeriodSearchTests
 
     <Fact>
     Public Sub RecordsArePlacedByTheirDayWhateverTheirOrder()
-        Dim bixpp As BIX_pp = New BixppOpener().Open(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "data", "sample.bixpp.xml"))
+        Dim bixpp As BIX_pp = New BixppOpener().Open(BixppOpenerTests.DataFile("sample.bixpp.xml"))
         bixpp.RecordSet(0).Days = 3
 
         Dim temperature As New Factor(bixpp, bixpp.RecordingDefinition.DataItemCollection(0))
