@@ -174,7 +174,7 @@ Namespace Bixpp.Schema20
 
             ' Fields are tested instead of properties so that walking the tree never creates empty
             ' children. Each child receives this Producer as its parent, in the order Link,
-            ' SubDivision, Brand, then GISinformation, Image, Sound (declared in Producer.2.vb).
+            ' SubDivision, Brand, then GISinformation, Image, Sound (declared in Producer.GisImageSound.vb).
             If Not __Link Is Nothing Then __Link.DepthFirstTraversal(Me, context)
 
             If Not __SubDivision Is Nothing Then __SubDivision.DepthFirstTraversal(Me, context)
