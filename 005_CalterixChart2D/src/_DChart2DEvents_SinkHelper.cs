@@ -61,11 +61,11 @@ namespace CalterixChart2D
             }
         }
 
-        public void Repaint(int deviceContext, int left, int top, int right, int bottom)
+        public void Repaint(int deviceContext, int left, int top, int width, int height)
         {
             if (m_RepaintDelegate != null)
             {
-                m_RepaintDelegate(deviceContext, left, top, right, bottom);
+                m_RepaintDelegate(deviceContext, left, top, width, height);
                 return;
             }
         }
@@ -80,27 +80,27 @@ namespace CalterixChart2D
         }
 
         /// <summary>
-        /// elevation, rotation and isOK come back to the control, so the handler can clamp the 3D
+        /// rotation, elevation and isOK come back to the control, so the handler can clamp the 3D
         /// view or refuse it.
         /// </summary>
-        public void View3DModify(ref int elevation, ref int rotation, ref bool isOK)
+        public void View3DModify(ref int rotation, ref int elevation, ref bool isOK)
         {
             if (m_View3DModifyDelegate != null)
             {
-                m_View3DModifyDelegate(ref elevation, ref rotation, ref isOK);
+                m_View3DModifyDelegate(ref rotation, ref elevation, ref isOK);
                 return;
             }
         }
 
         /// <summary>
-        /// isFinal is passed by value, but the rectangle and isOK are by ref, letting the handler
+        /// isReset is passed by value, but the rectangle and isOK are by ref, letting the handler
         /// adjust or reject the new plot area.
         /// </summary>
-        public void PlotAreaModify(bool isFinal, ref int left, ref int top, ref int right, ref int bottom, ref bool isOK)
+        public void PlotAreaModify(bool isReset, ref int left, ref int right, ref int top, ref int bottom, ref bool isOK)
         {
             if (m_PlotAreaModifyDelegate != null)
             {
-                m_PlotAreaModifyDelegate(isFinal, ref left, ref top, ref right, ref bottom, ref isOK);
+                m_PlotAreaModifyDelegate(isReset, ref left, ref right, ref top, ref bottom, ref isOK);
                 return;
             }
         }
