@@ -113,7 +113,7 @@ Public MustInherit Class Wizard
     ''' </summary>
     Public ReadOnly Property NeedsPreviousAndNextButtons() As Object Implements IWizard.NeedsPreviousAndNextButtons
         Get
-            Return forcePreviousAndNextButtions Or pages.Count > 1
+            Return forcePreviousAndNextButtons Or pages.Count > 1
         End Get
     End Property
     Public ReadOnly Property NeedsProgressMonitor() As Boolean Implements IWizard.NeedsProgressMonitor
@@ -134,7 +134,7 @@ Public MustInherit Class Wizard
     End Function
     Public MustOverride Function PerformFinish() As Boolean Implements IWizard.PerformFinish
 
-    Private forcePreviousAndNextButtions As Boolean = False
+    Private forcePreviousAndNextButtons As Boolean = False
     Private _needsProgressMonitor As Boolean = False
     Private _windowTitle As String = Nothing
 
