@@ -45,11 +45,11 @@ namespace CybeTix
         /// </summary>
         public int m_dwCookie;
 
-        public void Repaint(int left, int top, int right, int bottom, int flags)
+        public void Repaint(int hdc, int left, int top, int width, int height)
         {
             if (m_RepaintDelegate != null)
             {
-                m_RepaintDelegate(left, top, right, bottom, flags);
+                m_RepaintDelegate(hdc, left, top, width, height);
             }
         }
 
@@ -62,38 +62,38 @@ namespace CybeTix
         }
 
         /// <summary>
-        /// The values are passed by ref, so a handler can change x, y and scale or set cancel, and
-        /// the new values flow back to the control.
+        /// The values are passed by ref, so a handler can change the scale factor and shifts or clear
+        /// isOK, and the new values flow back to the control.
         /// </summary>
-        public void ViewportModify(ref double x, ref double y, ref double scale, ref bool cancel)
+        public void ViewportModify(ref double scaleFactor, ref double horizontalShift, ref double verticalShift, ref bool isOK)
         {
             if (m_ViewportModifyDelegate != null)
             {
-                m_ViewportModifyDelegate(ref x, ref y, ref scale, ref cancel);
+                m_ViewportModifyDelegate(ref scaleFactor, ref horizontalShift, ref verticalShift, ref isOK);
             }
         }
 
         /// <summary>
-        /// Same ref contract as ViewportModify: a handler can change depth, elevation and rotation
-        /// or set cancel, and the control sees the result.
+        /// Same ref contract as ViewportModify: a handler can change the X, Y and Z rotations or
+        /// clear isOK, and the control sees the result.
         /// </summary>
-        public void View3DModify(ref double depth, ref double elevation, ref double rotation, ref bool cancel)
+        public void View3DModify(ref double xRotation, ref double yRotation, ref double zRotation, ref bool isOK)
         {
             if (m_View3DModifyDelegate != null)
             {
-                m_View3DModifyDelegate(ref depth, ref elevation, ref rotation, ref cancel);
+                m_View3DModifyDelegate(ref xRotation, ref yRotation, ref zRotation, ref isOK);
             }
         }
 
         /// <summary>
-        /// Setting cancel in the handler reaches the control through ref; with no handler it keeps
+        /// Setting isOK in the handler reaches the control through ref; with no handler it keeps
         /// the value passed in.
         /// </summary>
-        public void ModifyStart(ref bool cancel)
+        public void ModifyStart(ref bool isOK)
         {
             if (m_ModifyStartDelegate != null)
             {
-                m_ModifyStartDelegate(ref cancel);
+                m_ModifyStartDelegate(ref isOK);
             }
         }
 
