@@ -15,13 +15,13 @@ namespace CalterixChart2D {
     public interface IValueLabelCollection {
         
         /// <summary>
-        /// DispId 0 makes this the default member, and TypeLibFunc 64 (FHidden) keeps it out of
+        /// DispId 0 makes this the default member, and TypeLibFunc FHidden keeps it out of
         /// browsers. Index travels as a VARIANT, so any boxed value the control accepts can be
         /// passed.
         /// </summary>
         [DispId(0)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Interface)]
         ValueLabel get__Item([In] [MarshalAs(UnmanagedType.Struct)] object Index);
         
@@ -57,7 +57,7 @@ namespace CalterixChart2D {
         
         [DispId(0)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Interface)]
         Label get__Item([In] [MarshalAs(UnmanagedType.Struct)] object Index);
         
@@ -94,7 +94,7 @@ namespace CalterixChart2D {
         
         [DispId(0)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Interface)]
         Marker get__Item([In] [MarshalAs(UnmanagedType.Struct)] object Index);
     }
@@ -142,7 +142,7 @@ namespace CalterixChart2D {
         
         [DispId(0)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern ValueLabel get__Item([In] [MarshalAs(UnmanagedType.Struct)] object Index);
         
@@ -172,7 +172,7 @@ namespace CalterixChart2D {
         
         [DispId(0)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern Label get__Item([In] [MarshalAs(UnmanagedType.Struct)] object Index);
         
@@ -354,13 +354,13 @@ namespace CalterixChart2D {
         /// </summary>
         [DispId(0)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.BStr)]
         string get__Item(int Index);
         
         [DispId(0)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void set__Item(int Index, [MarshalAs(UnmanagedType.BStr)] string p1);
         
         [DispId(3)]
@@ -410,7 +410,7 @@ namespace CalterixChart2D {
         
         [DispId(0)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern Marker get__Item([In] [MarshalAs(UnmanagedType.Struct)] object Index);
     }
@@ -426,13 +426,13 @@ namespace CalterixChart2D {
         
         [DispId(0)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.BStr)]
         public virtual extern string get__Item(int Index);
         
         [DispId(0)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-        [TypeLibFunc((short)64)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern void set__Item(int Index, [MarshalAs(UnmanagedType.BStr)] string p1);
         
         [DispId(3)]
