@@ -26,7 +26,7 @@ Public MustInherit Class Wizard
         _control.Controls.Add(CType(page, Control))
 
         pages.Add(page)
-        page.Wizard = CType(Me, IWizard)
+        page.Wizard = Me
         page.Visible = False
     End Sub
     ''' <summary>

@@ -156,9 +156,9 @@ Namespace Wizard
 
             ' Assumes currentPage is set. The back button is enabled only when the page recorded a
             ' previous page.
-            If Not backButton Is Nothing Then backButton.Enabled = (CType(currentPage, IWizardPage).PreviousPage IsNot Nothing)
+            If Not backButton Is Nothing Then backButton.Enabled = (currentPage.PreviousPage IsNot Nothing)
             If Not nextButton Is Nothing Then
-                canFlipToNextPage = CType(currentPage, IWizardPage).CanFlipToNextPage
+                canFlipToNextPage = currentPage.CanFlipToNextPage
                 nextButton.Enabled = canFlipToNextPage
             End If
             finishButton.Enabled = canFinish
@@ -239,8 +239,7 @@ Namespace Wizard
                 Me.messageImageLabel.Image = messageImage
                 Me.messageImageLabel.Visible = (Not messageImage Is Nothing)
             Else
-                Dim newErrorMessageLocal As String = errorMessage
-                UpdateMessage(newErrorMessageLocal)
+                UpdateMessage(errorMessage)
                 ' The error image is set only when the error first appears, so replacing one error
                 ' with another just changes the text.
                 If (Not showingError) Then
@@ -292,17 +291,11 @@ Namespace Wizard
             If message Is Nothing Then
                 message = ""
             End If
-            Dim newMessageLocal As String
-            If newImage Is Nothing Then
-                newMessageLocal = message
-            Else
-                newMessageLocal = message
-            End If
             messageImage = newImage
             ' The message and image are always stored, but they are only displayed when no error
             ' is showing.
             If showingError = False Then
-                UpdateMessage(newMessageLocal)
+                UpdateMessage(message)
                 Me.messageImageLabel.Image = messageImage
                 Me.messageImageLabel.Visible = (Not messageImage Is Nothing)
             End If
