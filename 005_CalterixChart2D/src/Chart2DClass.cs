@@ -51,11 +51,11 @@ namespace CalterixChart2D
 
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
 		[DispId(22)]
-		public virtual extern bool ShowChartEditorElement(System.Int16 Element, bool Show);
+		public virtual extern bool ShowChartEditorElement(short Element, bool Show);
 
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
 		[DispId(23)]
-		public virtual extern bool IsChartEditorElementVisible(System.Int16 Element);
+		public virtual extern bool IsChartEditorElementVisible(short Element);
 
 		[DispId(26)]
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]

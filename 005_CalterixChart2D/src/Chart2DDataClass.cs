@@ -93,12 +93,12 @@ namespace CalterixChart2D
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
 		[SpecialName]
 		[DispId(21)]
-		public virtual extern System.Int16 get_SeriesDisplay(int Series);
+		public virtual extern short get_SeriesDisplay(int Series);
 
 		[DispId(21)]
 		[SpecialName]
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
-		public virtual extern void set_SeriesDisplay(int Series, System.Int16 p1);
+		public virtual extern void set_SeriesDisplay(int Series, short p1);
 
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
 		[DispId(22)]

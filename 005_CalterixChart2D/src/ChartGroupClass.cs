@@ -44,7 +44,7 @@ namespace CalterixChart2D
 		[DispId(19)]
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
 		[return: MarshalAs(UnmanagedType.Interface)]
-		public virtual extern Chart2DDataIndexResult CoordToDataIndexObject(int XPixel, int YPixel, System.Int16 Focus);
+		public virtual extern Chart2DDataIndexResult CoordToDataIndexObject(int XPixel, int YPixel, short Focus);
 
 		[DispId(20)]
 		[MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
