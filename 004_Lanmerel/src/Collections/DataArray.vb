@@ -124,15 +124,15 @@ Public Class DataArray
         Get
             ' Missing slots are written as "*" so the text keeps every position. Join separates
             ' entries with a space.
-            Dim values(Count - 1) As String
+            Dim entries(Count - 1) As String
             For i As Integer = 0 To Count - 1
                 If dataExistences(i) Then
-                    values(i) = CType(Me.values(i), String)
+                    entries(i) = CType(values(i), String)
                 Else
-                    values(i) = "*"
+                    entries(i) = "*"
                 End If
             Next
-            Return Join(values)
+            Return Join(entries)
         End Get
         Set(ByVal Value As String)
             ' Entries are separated by spaces, and "*" leaves its slot missing. Example:
