@@ -7,7 +7,7 @@ namespace CybeTix
     /// <summary>
     /// Events are raised through _DChart3DEvents, as given by ComSourceInterfaces.
     /// </summary>
-    [ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType((short) 0x26), Guid("CA888F03-45F5-11CF-80B2-0020AF19EE14"), ComSourceInterfaces(typeof(_DChart3DEvents))]
+    [ComImport, ClassInterface(ClassInterfaceType.None), TypeLibType(0x26), Guid("CA888F03-45F5-11CF-80B2-0020AF19EE14"), ComSourceInterfaces(typeof(_DChart3DEvents))]
     public class Chart3DClass : _DChart3D, Chart3D, _DChart3DEvents_Event
     {
         /// <summary>

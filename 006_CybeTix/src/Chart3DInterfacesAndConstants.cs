@@ -6,14 +6,14 @@ namespace CybeTix
     
     
     /// <summary>
-    /// TypeLibType 16 marks the interface as dispatchable, so every call goes through IDispatch
+    /// InterfaceIsIDispatch makes the interface dispatch-only, so every call goes through IDispatch
     /// with the DispIds below rather than vtable order; member order here need not match the type
     /// library.
     /// </summary>
     [ComImport()]
     [Guid("2DC4A1F6-5CB3-11CF-80BC-0020AF19EE14")]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibType(((short)(16)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     public interface ILabelCollection
     {
         
@@ -33,7 +33,7 @@ namespace CybeTix
         /// collection's indexer syntax; TypeLibFunc 64 hides it from browsers.
         /// </summary>
         [DispId(0)]
-        [TypeLibFunc(((short)(64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Interface)]
         Label get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
         
@@ -44,7 +44,7 @@ namespace CybeTix
     [ComImport()]
     [Guid("2DC4A1FA-5CB3-11CF-80BC-0020AF19EE14")]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibType(((short)(16)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     public interface IValueLabelCollection
     {
 
@@ -56,7 +56,7 @@ namespace CybeTix
         void Remove([MarshalAs(UnmanagedType.Struct)] object Index);
 
         [DispId(0)]
-        [TypeLibFunc(((short)(64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Interface)]
         ValueLabel get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
 
@@ -67,7 +67,7 @@ namespace CybeTix
     [ComImport()]
     [Guid("022ED8BA-50F0-11CF-80BC-0020AF19EE14")]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibType(((short)(16)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     public interface IDataColorCollection
     {
         
@@ -87,7 +87,7 @@ namespace CybeTix
         /// takes two index arguments.
         /// </summary>
         [DispId(0)]
-        [TypeLibFunc(((short)(64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Interface)]
         DataColor get__Item([MarshalAs(UnmanagedType.Struct)] object Row, [MarshalAs(UnmanagedType.Struct)] object Column);
         
@@ -98,7 +98,7 @@ namespace CybeTix
     [ComImport()]
     [Guid("7951F672-5749-11CF-80BC-0020AF19EE14")]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibType(((short)(16)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     public interface IContourStyleCollection
     {
         
@@ -126,7 +126,7 @@ namespace CybeTix
         bool Save([MarshalAs(UnmanagedType.BStr)] string FileName);
         
         [DispId(0)]
-        [TypeLibFunc(((short)(64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [return: MarshalAs(UnmanagedType.Interface)]
         ContourStyle get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
         
@@ -141,7 +141,7 @@ namespace CybeTix
     [ComImport()]
     [Guid("7951F674-5749-11CF-80BC-0020AF19EE14")]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibType(((short)(16)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     public interface IContourLevels
     {
         
@@ -150,11 +150,11 @@ namespace CybeTix
         /// both take the same VARIANT index.
         /// </summary>
         [DispId(0)]
-        [TypeLibFunc(((short)(64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         double get__Value([MarshalAs(UnmanagedType.Struct)] object Index);
         
         [DispId(0)]
-        [TypeLibFunc(((short)(64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void set__Value([MarshalAs(UnmanagedType.Struct)] object Index, double p1);
         
         [DispId(4)]
@@ -344,7 +344,7 @@ namespace CybeTix
     [ComImport()]
     [Guid("3D931501-4601-11CF-80B2-0020AF19EE14")]
     [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
-    [TypeLibType(((short)(16)))]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
     public interface _DChart3D
     {
         /// <summary>
@@ -421,7 +421,7 @@ namespace CybeTix
     [ComImport()]
     [Guid("2DC4A1F7-5CB3-11CF-80BC-0020AF19EE14")]
     [ClassInterface(ClassInterfaceType.None)]
-    [TypeLibType(((short)(2)))]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class LabelCollectionClass : ILabelCollection, LabelCollection
     {
         
@@ -439,7 +439,7 @@ namespace CybeTix
         public virtual extern void Remove([MarshalAs(UnmanagedType.Struct)] object Index);
         
         [DispId(0)]
-        [TypeLibFunc(((short)(64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern Label get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
@@ -452,7 +452,7 @@ namespace CybeTix
     [ComImport()]
     [Guid("2DC4A1FB-5CB3-11CF-80BC-0020AF19EE14")]
     [ClassInterface(ClassInterfaceType.None)]
-    [TypeLibType(((short)(2)))]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     public class ValueLabelCollectionClass : IValueLabelCollection, ValueLabelCollection
     {
 
@@ -470,7 +470,7 @@ namespace CybeTix
         public virtual extern void Remove([MarshalAs(UnmanagedType.Struct)] object Index);
 
         [DispId(0)]
-        [TypeLibFunc(((short)(64)))]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [MethodImpl(MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [return: MarshalAs(UnmanagedType.Interface)]
         public virtual extern ValueLabel get__Item([MarshalAs(UnmanagedType.Struct)] object Index);

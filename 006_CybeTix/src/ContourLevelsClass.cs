@@ -8,7 +8,7 @@ namespace CybeTix
     /// COM coclass wrapper for the contour level list; the runtime supplies every method body, so
     /// member order, DispIds and signatures must match the type library exactly.
     /// </summary>
-    [TypeLibType(2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [Guid("7951F675-5749-11CF-80BC-0020AF19EE14")]
     [ComImport]
     [ClassInterface(ClassInterfaceType.None)]
@@ -19,7 +19,7 @@ namespace CybeTix
         /// TypeLibFunc 0x40 hides it from browsers.
         /// </summary>
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType = MethodCodeType.Runtime)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [DispId(0)]
         [SpecialName]
         public virtual extern double get__Value([MarshalAs(UnmanagedType.Struct)] object Index);
@@ -30,7 +30,7 @@ namespace CybeTix
         [DispId(0)]
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [SpecialName]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         public virtual extern void set__Value([MarshalAs(UnmanagedType.Struct)] object Index, double p1);
         /// <summary>
         /// Levels are plain doubles, so Remove must be passed the same value that was added rather

@@ -8,7 +8,7 @@ namespace CybeTix
     /// Coclass for contour styles; the runtime implements the bodies, so the declarations must stay
     /// aligned with the type library.
     /// </summary>
-    [TypeLibType(2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [Guid("7951F673-5749-11CF-80BC-0020AF19EE14")]
     [ComImport]
     [ClassInterface(ClassInterfaceType.None)]
@@ -55,7 +55,7 @@ namespace CybeTix
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(0)]
         [return: MarshalAs(UnmanagedType.Interface)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [SpecialName]
         public virtual extern ContourStyle get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
         [DispId(10)]

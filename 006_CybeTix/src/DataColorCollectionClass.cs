@@ -7,7 +7,7 @@ namespace CybeTix
     /// <summary>
     /// Coclass for per-point colour overrides, keyed by a row and column pair.
     /// </summary>
-    [TypeLibType(2)]
+    [TypeLibType(TypeLibTypeFlags.FCanCreate)]
     [ClassInterface(ClassInterfaceType.None)]
     [Guid("022ED8BB-50F0-11CF-80BC-0020AF19EE14")]
     [ComImport]
@@ -34,7 +34,7 @@ namespace CybeTix
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [DispId(0)]
         [return: MarshalAs(UnmanagedType.Interface)]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         [SpecialName]
         public virtual extern DataColor get__Item([MarshalAs(UnmanagedType.Struct)] object Row, [MarshalAs(UnmanagedType.Struct)] object Column);
         [MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]

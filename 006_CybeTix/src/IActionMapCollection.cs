@@ -5,11 +5,11 @@ namespace CybeTix
     using System.Runtime.InteropServices;
 
     /// <summary>
-    /// Dispatch-only interface (InterfaceType 2), so every call goes through IDispatch by DispId.
+    /// Dispatch-only interface (InterfaceIsIDispatch), so every call goes through IDispatch by DispId.
     /// </summary>
     [ComImport]
-    [TypeLibType(0x10)]
-    [InterfaceType(2)]
+    [TypeLibType(TypeLibTypeFlags.FHidden)]
+    [InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     [Guid("7DAA7405-93E3-11CF-B9E1-00A024169263")]
     public interface IActionMapCollection
     {
@@ -30,7 +30,7 @@ namespace CybeTix
         [DispId(0)]
         [return: MarshalAs(UnmanagedType.Interface)]
         [SpecialName]
-        [TypeLibFunc((short)0x40)]
+        [TypeLibFunc(TypeLibFuncFlags.FHidden)]
         ActionMap get__Item(short Message, short Modifier, short KeyCode);
         /// <summary>
         /// RemoveAll and Reset are declared as separate calls.

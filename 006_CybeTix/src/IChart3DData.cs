@@ -8,7 +8,7 @@ namespace CybeTix
     /// Dispatch interface for the grid data. The getter and setter pairs share DispIds, which makes
     /// each pair one property.
     /// </summary>
-    [ComImport, TypeLibType(0x10), Guid("F05F4884-5272-11CF-80BC-0020AF19EE14"), InterfaceType(2)]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FHidden), Guid("F05F4884-5272-11CF-80BC-0020AF19EE14"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch)]
     public interface IChart3DData
     {
         /// <summary>
@@ -26,9 +26,9 @@ namespace CybeTix
         double get_Value(int Row, int Column);
         [DispId(0x13), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), SpecialName]
         void set_Value(int Row, int Column, double p2);
-        [SpecialName, MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc((short)0x40), DispId(0)]
+        [SpecialName, MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0)]
         double get__Value(int Row, int Column);
-        [SpecialName, DispId(0), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc((short)0x40)]
+        [SpecialName, DispId(0), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime), TypeLibFunc(TypeLibFuncFlags.FHidden)]
         void set__Value(int Row, int Column, double p2);
         /// <summary>
         /// Weight is passed straight through to the control; this declaration puts no bound on it.

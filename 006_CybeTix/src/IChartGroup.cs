@@ -9,7 +9,7 @@ namespace CybeTix
     /// Dispatch interface whose DefaultMember is _ChartType, so a late-bound default read returns
     /// the chart type.
     /// </summary>
-    [ComImport, Guid("0BDF1A10-54D2-11CF-80BC-0020AF19EE14"), InterfaceType(2), DefaultMember("_ChartType"), TypeLibType(0x10)]
+    [ComImport, Guid("0BDF1A10-54D2-11CF-80BC-0020AF19EE14"), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), DefaultMember("_ChartType"), TypeLibType(TypeLibTypeFlags.FHidden)]
     public interface IChartGroup
     {
         /// <summary>

@@ -7,14 +7,14 @@ namespace CybeTix
     /// <summary>
     /// Dispatch-only collection that exposes only the indexer.
     /// </summary>
-    [ComImport, InterfaceType(2), Guid("0BDF1A12-54D2-11CF-80BC-0020AF19EE14"), TypeLibType(0x10)]
+    [ComImport, InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("0BDF1A12-54D2-11CF-80BC-0020AF19EE14"), TypeLibType(TypeLibTypeFlags.FHidden)]
     public interface IChartGroupCollection
     {
         /// <summary>
         /// Index is a VARIANT passed through to the control; no range check is made on the managed
         /// side.
         /// </summary>
-        [SpecialName, TypeLibFunc((short)0x40), DispId(0), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [SpecialName, TypeLibFunc(TypeLibFuncFlags.FHidden), DispId(0), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [return: MarshalAs(UnmanagedType.Interface)]
         ChartGroup get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
         /// <summary>

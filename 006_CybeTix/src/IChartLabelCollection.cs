@@ -8,7 +8,7 @@ namespace CybeTix
     /// Dispatch collection of chart labels. Add takes no arguments, so the new label is set up
     /// after it is created.
     /// </summary>
-    [ComImport, TypeLibType(0x10), InterfaceType(2), Guid("7205ECE0-5B24-11CF-80BC-0020AF19EE14")]
+    [ComImport, TypeLibType(TypeLibTypeFlags.FHidden), InterfaceType(ComInterfaceType.InterfaceIsIDispatch), Guid("7205ECE0-5B24-11CF-80BC-0020AF19EE14")]
     public interface IChartLabelCollection
     {
         [DispId(3), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
@@ -19,7 +19,7 @@ namespace CybeTix
         /// </summary>
         [DispId(4), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         void Remove([MarshalAs(UnmanagedType.Struct)] object Index);
-        [SpecialName, DispId(0), TypeLibFunc((short)0x40), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
+        [SpecialName, DispId(0), TypeLibFunc(TypeLibFuncFlags.FHidden), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
         [return: MarshalAs(UnmanagedType.Interface)]
         ChartLabel get__Item([MarshalAs(UnmanagedType.Struct)] object Index);
         [DispId(6), MethodImpl(MethodImplOptions.PreserveSig | MethodImplOptions.InternalCall, MethodCodeType=MethodCodeType.Runtime)]
