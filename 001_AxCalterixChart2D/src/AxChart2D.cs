@@ -7,7 +7,6 @@ using CalterixChart2D;
 
 namespace AxCalterixChart2D
 {
-    // Declaration
     [DefaultEvent("ModifyEnd")]
     [Clsid("{92d71e93-25a8-11cf-a640-9986b64d9618}")]
     [DesignTimeVisible(true)]
@@ -39,7 +38,6 @@ namespace AxCalterixChart2D
         private EventHandler DblClickEvent = null;
         private EventHandler ClickEventEvent = null;
 
-        // Constructor
         public AxChart2D()
             : base("92d71e93-25a8-11cf-a640-9986b64d9618")
         {
@@ -48,7 +46,6 @@ namespace AxCalterixChart2D
             SetAboutBoxDelegate(new AxHost.AboutBoxDelegate(this.AboutBox));
         }
 
-        // Methods
         public virtual void AboutBox()
         {
             if (ocx == null)
@@ -200,7 +197,6 @@ namespace AxCalterixChart2D
             ocx.Refresh();
         }
 
-        // Properties
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         [Browsable(false)]
         [DispId(1)]
@@ -482,7 +478,6 @@ namespace AxCalterixChart2D
             }
         }
 
-        // Events
         public event _DChart2DEvents_ZoomAxisModifyEventHandler ZoomAxisModify
         {
             // Each add and remove accessor is marked Synchronized, so it locks on this instance.
