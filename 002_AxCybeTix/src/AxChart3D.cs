@@ -7,7 +7,6 @@ using CybeTix;
 
 namespace AxCybeTix
 {
-    // Declaration
     [DefaultEvent("ModifyEnd")]
     [Clsid("{ca888f03-45f5-11cf-80b2-0020af19ee14}")]
     [DesignTimeVisible(true)]
@@ -33,14 +32,12 @@ namespace AxCybeTix
         private EventHandler DblClickEvent = null;
         private EventHandler ClickEventEvent = null;
 
-        // Constructor
         public AxChart3D()
             : base("ca888f03-45f5-11cf-80b2-0020af19ee14")
         {
             SetAboutBoxDelegate(new AxHost.AboutBoxDelegate(this.AboutBox));
         }
 
-        // Methods
         public virtual void AboutBox()
         {
             if (ocx == null)
@@ -154,7 +151,6 @@ namespace AxCybeTix
             ocx.Refresh();
         }
 
-        // Properties
         [DesignerSerializationVisibility(DesignerSerializationVisibility.Hidden)]
         [DispId(6)]
         public virtual bool IsBatched
@@ -214,7 +210,6 @@ namespace AxCybeTix
             }
         }
 
-        // Events
         // Events whose name Control already has (Click, KeyDown, KeyPress, KeyUp, MouseDown,
         // MouseMove, MouseUp, Resize) carry an "Event" suffix; their fields gain a second one.
         public event _DChart3DEvents_RepaintEventHandler Repaint
