@@ -82,12 +82,12 @@ namespace AxCalterixChart2D
         /// The URL string is passed straight to the control. Whether it loads synchronously is up
         /// to the control.
         /// </summary>
-        public virtual bool LoadURL(string uRLName)
+        public virtual bool LoadURL(string urlName)
         {
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("LoadURL", ActiveXInvokeKind.MethodInvoke);
 
-            return ocx.LoadURL(uRLName);
+            return ocx.LoadURL(urlName);
         }
 
         /// <summary>
