@@ -62,12 +62,12 @@ namespace AxCybeTix
             return ocx.SaveImageAsJpeg(fileName, quality, grayScale, optimizeCompression, progressiveJpeg);
         }
 
-        public virtual bool LoadURL(string uRLName)
+        public virtual bool LoadURL(string urlName)
         {
             if (ocx == null)
                 throw new AxHost.InvalidActiveXStateException("LoadURL", ActiveXInvokeKind.MethodInvoke);
 
-            return ocx.LoadURL(uRLName);
+            return ocx.LoadURL(urlName);
         }
 
         public virtual bool IsChartEditorElementVisible(short element)
