@@ -52,7 +52,6 @@ namespace AxCalterixChart2D
       rotation = e.rotation;
       elevation = e.elevation;
       isOK = e.isOK;
-     return;
     }
     
     public virtual void PlotAreaModify(bool isReset, ref int left, ref int right, ref int top, ref int bottom, ref bool isOK) 
