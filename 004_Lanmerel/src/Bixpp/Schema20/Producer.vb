@@ -129,7 +129,7 @@ Namespace Bixpp.Schema20
         ''' 空文字列が必須のプロパティであれば、ここに空文字列を入れておく。「初期化して下さい」という意味。
         ''' </remarks>
         Sub New()
-            ' These four are set to an empty string so their elements are always written; ID,
+            ' These five are set to an empty string so their elements are always written; ID,
             ' Comment and the child objects start as Nothing and are omitted.
             Name = String.Empty
             PostAddress = String.Empty
