@@ -1,7 +1,7 @@
 // Stands in for the 3D chart ActiveX control (coclass CybeTix.Chart3DClass) that AxCybeTix.AxChart3D
 // hosts. It keeps the elevation grid the program sets (ChartGroups(1).ElevationData.RowCount,
 // .ColumnCount, .Value(row, column)) and the chart area's axes, and draws the grid as a wireframe
-// seen from its current rotation and elevation. ActionMaps keep their entries, and CallAction
+// seen from its current rotation and elevation, NaN cells left out as holes. ActionMaps keep their entries, and CallAction
 // applies the mapped action (rotate, scale, translate, reset) to that view. Members nothing
 // calls throw NotSupportedException.
 using System;
@@ -153,8 +153,9 @@ namespace Stubs.ActiveX
             g.SmoothingMode = SmoothingMode.AntiAlias;
             ElevationData3D data = groups.Group.ElevationData;
             AxisObject zAxis = Area.Axes[3];
-            double zMin = zAxis.Min.IsDefault ? (data.Cells.Length > 0 ? data.Cells.Cast<double>().Min() : 0) : zAxis.Min.Value;
-            double zMax = zAxis.Max.IsDefault ? (data.Cells.Length > 0 ? data.Cells.Cast<double>().Max() : 1) : zAxis.Max.Value;
+            double[] values = data.Cells.Cast<double>().Where(v => !double.IsNaN(v)).ToArray();
+            double zMin = zAxis.Min.IsDefault ? (values.Length > 0 ? values.Min() : 0) : zAxis.Min.Value;
+            double zMax = zAxis.Max.IsDefault ? (values.Length > 0 ? values.Max() : 1) : zAxis.Max.Value;
             if (zMax <= zMin) zMax = zMin + 1;
             double r = rotation * Math.PI / 180, el = elevation * Math.PI / 180;
             double size = Math.Min(bounds.Width, bounds.Height) * 0.3 * scale;
@@ -179,18 +180,22 @@ namespace Stubs.ActiveX
             Func<int, int, double> xOf = (i, n) => n > 1 ? -1 + 2.0 * i / (n - 1) : 0;
             using (Pen pen = new Pen(Color.Blue))
             {
+                // A NaN cell is a hole: the lines through it stop on each side.
+                Action<IEnumerable<int>, Func<int, int>, Func<int, int>> drawLine = (steps, rowOf, colOf) =>
+                {
+                    var run = new List<PointF>();
+                    foreach (int k in steps.Concat(new[] { -1 }))
+                    {
+                        double v = k < 0 ? double.NaN : data.Cells[rowOf(k), colOf(k)];
+                        if (!double.IsNaN(v)) { run.Add(at(xOf(colOf(k), cols), xOf(rowOf(k), rows), zOf(v))); continue; }
+                        if (run.Count > 1) g.DrawLines(pen, run.ToArray());
+                        run.Clear();
+                    }
+                };
                 for (int i = 0; i < rows; i++)
-                {
-                    PointF[] line = Enumerable.Range(0, cols).Select(j => at(xOf(j, cols), xOf(i, rows), zOf(data.Cells[i, j]))).ToArray();
-                    if (line.Length > 1)
-                        g.DrawLines(pen, line);
-                }
+                    drawLine(Enumerable.Range(0, cols), j => i, j => j);
                 for (int j = 0; j < cols; j++)
-                {
-                    PointF[] line = Enumerable.Range(0, rows).Select(i => at(xOf(j, cols), xOf(i, rows), zOf(data.Cells[i, j]))).ToArray();
-                    if (line.Length > 1)
-                        g.DrawLines(pen, line);
-                }
+                    drawLine(Enumerable.Range(0, rows), i => i, i => j);
             }
         }
 
