@@ -275,9 +275,9 @@ Public Class R2ChartPanel
                 ' Clearing the maps first leaves only this mode's bindings active. Every mode
                 ' except Information keeps the same right-button-up binding.
                 Me.Chart3D.ActionMaps.RemoveAll()
-                Me.Chart3D.ActionMaps.Add(WM_LBUTTONDOWN, 0, 0, 102)
-                Me.Chart3D.ActionMaps.Add(WM_MOUSEMOVE, 1, 0, 4)
-                Me.Chart3D.ActionMaps.Add(WM_RBUTTONUP, 2, 0, 11)
+                Me.Chart3D.ActionMaps.Add(WM_LBUTTONDOWN, 0, 0, CybeTix.ActionConstants.oc3dActionRotateZAxis)
+                Me.Chart3D.ActionMaps.Add(WM_MOUSEMOVE, MK_LBUTTON, 0, CybeTix.ActionConstants.oc3dActionRotate)
+                Me.Chart3D.ActionMaps.Add(WM_RBUTTONUP, MK_RBUTTON, 0, CybeTix.ActionConstants.oc3dActionReset)
                 ' The toggle buttons are kept mutually exclusive by hand.
                 e.Button.Pushed = True
                 Me.ChartMoveButton.Pushed = False
@@ -287,8 +287,8 @@ Public Class R2ChartPanel
             Case "ChartMove"
                 Me._mouseType = MouseType.MOVE
                 Me.Chart3D.ActionMaps.RemoveAll()
-                Me.Chart3D.ActionMaps.Add(WM_MOUSEMOVE, 1, 0, 6)
-                Me.Chart3D.ActionMaps.Add(WM_RBUTTONUP, 2, 0, 11)
+                Me.Chart3D.ActionMaps.Add(WM_MOUSEMOVE, MK_LBUTTON, 0, CybeTix.ActionConstants.oc3dActionTranslate)
+                Me.Chart3D.ActionMaps.Add(WM_RBUTTONUP, MK_RBUTTON, 0, CybeTix.ActionConstants.oc3dActionReset)
                 e.Button.Pushed = True
                 Me.ChartRotateButton.Pushed = False
                 Me.ChartZoomButton.Pushed = False
@@ -296,8 +296,8 @@ Public Class R2ChartPanel
             Case "ChartZoom"
                 Me._mouseType = MouseType.ZOOM
                 Me.Chart3D.ActionMaps.RemoveAll()
-                Me.Chart3D.ActionMaps.Add(WM_MOUSEMOVE, 1, 0, 5)
-                Me.Chart3D.ActionMaps.Add(WM_RBUTTONUP, 2, 0, 11)
+                Me.Chart3D.ActionMaps.Add(WM_MOUSEMOVE, MK_LBUTTON, 0, CybeTix.ActionConstants.oc3dActionScale)
+                Me.Chart3D.ActionMaps.Add(WM_RBUTTONUP, MK_RBUTTON, 0, CybeTix.ActionConstants.oc3dActionReset)
                 e.Button.Pushed = True
                 Me.ChartMoveButton.Pushed = False
                 Me.ChartRotateButton.Pushed = False
