@@ -187,7 +187,7 @@ Public Class R2ChartPanel
         End Select
     End Sub
 
-    Private Sub DrawR2Chart(ByVal r2(,) As Double)
+    Private Sub DrawR2Chart(ByVal rMatrix(,) As Double)
         ' Every elevation write and axis change happens between IsBatched True and False.
         Me.Chart3D.IsBatched = True
         If maxValueChangeable Then
@@ -204,14 +204,14 @@ Public Class R2ChartPanel
             For j As Integer = 0 To Me.AnalyzedData.MaxAverageTerm - 1
                 ' Elevation cells are addressed from 1 while the matrix starts at 0, so r(0, 0)
                 ' goes to Value(1, 1). Squaring drops the sign: -0.6 and 0.6 both plot as 0.36.
-                Me.Chart3D.ChartGroups(1).ElevationData.Value(i + 1, j + 1) = r2(i, j) * r2(i, j)
+                Me.Chart3D.ChartGroups(1).ElevationData.Value(i + 1, j + 1) = rMatrix(i, j) * rMatrix(i, j)
             Next
         Next
         Me.Chart3D.ChartArea.Axes(3).Title.Text = "correlation(R2)"
         Me.Chart3D.IsBatched = False
     End Sub
 
-    Private Sub DrawRChart(ByVal r2(,) As Double)
+    Private Sub DrawRChart(ByVal rMatrix(,) As Double)
         Me.Chart3D.IsBatched = True
         If maxValueChangeable Then
             Me.Chart3D.ChartArea.Axes(3).Max.IsDefault = True
@@ -222,14 +222,14 @@ Public Class R2ChartPanel
 
         For i As Integer = 0 To Me.AnalyzedData.MaxReturnDays
             For j As Integer = 0 To Me.AnalyzedData.MaxAverageTerm - 1
-                Me.Chart3D.ChartGroups(1).ElevationData.Value(i + 1, j + 1) = r2(i, j)
+                Me.Chart3D.ChartGroups(1).ElevationData.Value(i + 1, j + 1) = rMatrix(i, j)
             Next
         Next
         Me.Chart3D.ChartArea.Axes(3).Title.Text = "correlation(R)"
         Me.Chart3D.IsBatched = False
     End Sub
 
-    Private Sub DrawPositiveOrNegativeChart(ByVal r2(,) As Double)
+    Private Sub DrawPositiveOrNegativeChart(ByVal rMatrix(,) As Double)
         Me.Chart3D.IsBatched = True
         ' The axis is held at -2 to 2 so the -1 and +1 plateaus sit inside the axis with room to
         ' spare.
@@ -238,7 +238,7 @@ Public Class R2ChartPanel
         For i As Integer = 0 To Me.AnalyzedData.MaxReturnDays
             For j As Integer = 0 To Me.AnalyzedData.MaxAverageTerm - 1
                 ' Zero counts as positive and plots at +1, matching the "+" shown in the table.
-                If r2(i, j) < 0 Then
+                If rMatrix(i, j) < 0 Then
                     Me.Chart3D.ChartGroups(1).ElevationData.Value(i + 1, j + 1) = -1.0
                 Else
                     Me.Chart3D.ChartGroups(1).ElevationData.Value(i + 1, j + 1) = 1.0
