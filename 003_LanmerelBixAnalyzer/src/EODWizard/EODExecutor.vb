@@ -42,11 +42,11 @@ Public Class EODExecutor
         Dim rBank As Double(,,) = New Double(num_factors, max_before_days, max_average_terms - 1) {}
         Dim minBank As Double(,,) = New Double(num_factors, max_before_days, max_average_terms - 1) {}
         Dim maxR2(num_factors) As Double
-        Dim cnt As Integer = CInt(0)
+        Dim cnt As Integer = 0
 
         Try
             progress.Begin(0, Me.AnalyzedData.AllFactor.Count - 1)
-            For j As Short = CShort(0) To CShort(num_factors - 1)
+            For j As Short = 0 To CShort(num_factors - 1)
                 progress.SetText("処理中: " + factors(j).Name)
                 progress.Increment(1)
                 ' Aborting skips all Factor updates and OnAnalyzeFinished; Finally still ends
@@ -111,7 +111,6 @@ Public Class EODExecutor
 
         For iter As Integer = 0 To num_factors - 1
             Dim currentFactor As Factor = factors(iter)
-            Dim index As Integer = currentFactor.Index
 
             ' Target and current-day factors get lag 0, term 1 regardless; MaxR2 and RMatrix still
             ' reflect the search.
@@ -204,7 +203,7 @@ Public Class EODExecutor
         Next
 
         aveX = aveX / (E + 1)
-        StV = Math.Sqrt(CDbl(Sum_Sum / (E + 1) - aveX * aveX))
+        StV = Math.Sqrt(Sum_Sum / (E + 1) - aveX * aveX)
         Sum_Sum = 0
         For i = 0 To E
             Sub_Sum = avY(i)
@@ -214,7 +213,7 @@ Public Class EODExecutor
 
 
         aveY = aveY / (E + 1)
-        StW = Math.Sqrt(CDbl(Sum_Sum / (E + 1) - aveY * aveY))
+        StW = Math.Sqrt(Sum_Sum / (E + 1) - aveY * aveY)
         aveXY = 0
         Sum_Sum = 0
         For i = 0 To E
