@@ -126,16 +126,16 @@ Public Class EODExecutor
             End If
 
             ' Each Factor gets its own copy of its rBank slice.
-            Dim punc As Double(,) = New Double(max_before_days, max_average_terms - 1) {}
+            Dim rMatrix As Double(,) = New Double(max_before_days, max_average_terms - 1) {}
 
             For elem As Integer = 0 To max_before_days
                 For elem1 As Integer = 0 To max_average_terms - 1
-                    punc(elem, elem1) = rBank(iter, elem, elem1)
+                    rMatrix(elem, elem1) = rBank(iter, elem, elem1)
                 Next
             Next
             currentFactor.MaxR2 = maxR2(iter)
 
-            currentFactor.RMatrix = punc
+            currentFactor.RMatrix = rMatrix
             currentFactor.IsPositiveCorrelation = isPositiveCorrelationArray(iter) Like "正"
             ' Uses the lag and term just stored, overrides included.
             currentFactor.MaxR2Average = AverageCalculator.CalcurateAverage(currentFactor.Record, currentFactor.ReturnDays, currentFactor.AverageTerm)
