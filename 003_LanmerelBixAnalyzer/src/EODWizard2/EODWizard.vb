@@ -198,7 +198,6 @@ Namespace EODWizard2
     End Sub
 
     Private Sub CurrentDayPage_CloseFromNext(ByVal sender As Object, ByVal e As PageEventArgs) Handles CurrentDayPage.CloseFromNext, CurrentDayPage.CloseFromBack
-      Dim factors As New FactorCollection
       Dim factor As Factor
 
       ' Every listed factor is cleared first, so that only the checked ones end up True.
@@ -206,7 +205,6 @@ Namespace EODWizard2
         factor.UseCurrentDay = False
       Next
       For Each factor In Me.currentDayListBox.CheckedItems
-        factors.Add(Me.AnalyzedData.AllFactor.GetFactorByIndex(factor.Index))
         factor.UseCurrentDay = True
       Next
 
