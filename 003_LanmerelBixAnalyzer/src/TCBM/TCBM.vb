@@ -39,7 +39,7 @@ Public NotInheritable Class TCBM
         ByRef mname As String, _
         ByVal outerrlmt As Single, _
         ByRef baseVal As Single, _
-        ByRef untiVal As Single, _
+        ByRef unitVal As Single, _
         ByVal renewal As Short, _
         ByVal FF As Single _
         ) As Integer
