@@ -1,5 +1,3 @@
-Imports Microsoft.Office.Interop
-
 Imports Lanmerel.Bixpp
 Imports System.Xml.Serialization
 

@@ -1,5 +1,4 @@
 Imports Microsoft.VisualBasic
-Imports Microsoft.VisualBasic.Compatibility
 Imports System
 
 
