@@ -43,11 +43,11 @@ Partial Public Class EODResultGridPanel
         Dim dm As DataModelBase = New DataModelBase(GetType(String))
         dm.EnableEdit = False
 
-        Dim c As New VisualModels.Common()
-        c.TextAlignment = ContentAlignment.MiddleRight
+        Dim visualModelRight As New VisualModels.Common()
+        visualModelRight.TextAlignment = ContentAlignment.MiddleRight
 
-        Dim positiveVM As VisualModels.Common = New VisualModels.Common
-        positiveVM.TextAlignment = ContentAlignment.MiddleCenter
+        Dim visualModelCenter As VisualModels.Common = New VisualModels.Common
+        visualModelCenter.TextAlignment = ContentAlignment.MiddleCenter
 
         ' There is one row per factor plus the header: 3 factors give 4 rows.
         Grid.RowsCount = allFactor.Count + 1
@@ -59,15 +59,15 @@ Partial Public Class EODResultGridPanel
             f = allFactor(i)
 
             Grid(i + 1, 0) = New Cell(f.Name, dm)
-            Grid(i + 1, 1) = New Cell(f.ReturnDays, dm, c)
-            Grid(i + 1, 2) = New Cell(f.AverageTerm, dm, c)
-            Grid(i + 1, 3) = New Cell(f.MaxR2, dm, c)
+            Grid(i + 1, 1) = New Cell(f.ReturnDays, dm, visualModelRight)
+            Grid(i + 1, 2) = New Cell(f.AverageTerm, dm, visualModelRight)
+            Grid(i + 1, 3) = New Cell(f.MaxR2, dm, visualModelRight)
 
             ' Column 4 shows only the sign. The squared value in column 3 cannot show it.
             If f.IsPositiveCorrelation Then
-                Grid(i + 1, 4) = New Cell("+", dm, positiveVM)
+                Grid(i + 1, 4) = New Cell("+", dm, visualModelCenter)
             Else
-                Grid(i + 1, 4) = New Cell("-", dm, positiveVM)
+                Grid(i + 1, 4) = New Cell("-", dm, visualModelCenter)
             End If
 
         Next i
