@@ -60,21 +60,21 @@ Public Class R2ChartPanel
         Grid.Redim(8, 1)
         Dim valueModel As New SourceGrid2.DataModels.DataModelBase(GetType(String))
         valueModel.EnableEdit = False
-        Dim centerModel As New SourceGrid2.VisualModels.Common
-        centerModel.TextAlignment = SourceLibrary.Drawing.ContentAlignment.MiddleLeft
-        centerModel.BackColor = System.Drawing.Color.FromName("Control")
-        Dim nameModel As SourceGrid2.VisualModels.IVisualModel = New SourceGrid2.VisualModels.Common()
-        nameModel.TextAlignment = SourceLibrary.Drawing.ContentAlignment.MiddleRight
+        Dim captionModel As New SourceGrid2.VisualModels.Common
+        captionModel.TextAlignment = SourceLibrary.Drawing.ContentAlignment.MiddleLeft
+        captionModel.BackColor = System.Drawing.Color.FromName("Control")
+        Dim valueCellModel As SourceGrid2.VisualModels.IVisualModel = New SourceGrid2.VisualModels.Common()
+        valueCellModel.TextAlignment = SourceLibrary.Drawing.ContentAlignment.MiddleRight
         Dim digitModel As New SourceGrid2.VisualModels.Common
         digitModel.TextAlignment = SourceLibrary.Drawing.ContentAlignment.MiddleCenter
-        Grid(0, 0) = New SourceGrid2.Cells.Real.Cell("戻り日数", valueModel, centerModel)
-        Grid(2, 0) = New SourceGrid2.Cells.Real.Cell("平均期間", valueModel, centerModel)
-        Grid(4, 0) = New SourceGrid2.Cells.Real.Cell("相関係数二乗値", valueModel, centerModel)
-        Grid(6, 0) = New SourceGrid2.Cells.Real.Cell("相関の正負", valueModel, centerModel)
-        Grid(1, 0) = New SourceGrid2.Cells.Real.Cell(" ", valueModel, nameModel)
-        Grid(3, 0) = New SourceGrid2.Cells.Real.Cell(" ", valueModel, nameModel)
-        Grid(5, 0) = New SourceGrid2.Cells.Real.Cell(0.0, valueModel, nameModel)
-        Grid(7, 0) = New SourceGrid2.Cells.Real.Cell(" ", valueModel, nameModel)
+        Grid(0, 0) = New SourceGrid2.Cells.Real.Cell("戻り日数", valueModel, captionModel)
+        Grid(2, 0) = New SourceGrid2.Cells.Real.Cell("平均期間", valueModel, captionModel)
+        Grid(4, 0) = New SourceGrid2.Cells.Real.Cell("相関係数二乗値", valueModel, captionModel)
+        Grid(6, 0) = New SourceGrid2.Cells.Real.Cell("相関の正負", valueModel, captionModel)
+        Grid(1, 0) = New SourceGrid2.Cells.Real.Cell(" ", valueModel, valueCellModel)
+        Grid(3, 0) = New SourceGrid2.Cells.Real.Cell(" ", valueModel, valueCellModel)
+        Grid(5, 0) = New SourceGrid2.Cells.Real.Cell(0.0, valueModel, valueCellModel)
+        Grid(7, 0) = New SourceGrid2.Cells.Real.Cell(" ", valueModel, valueCellModel)
 
         Grid.AutoSize()
     End Sub
