@@ -258,7 +258,7 @@ Public Class R2ChartPanel
 
     End Sub
 
-    Private Sub ToolBar1_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ChartControlToolBar.ButtonClick
+    Private Sub ChartControlToolBar_ButtonClick(ByVal sender As Object, ByVal e As System.Windows.Forms.ToolBarButtonClickEventArgs) Handles ChartControlToolBar.ButtonClick
         ' These strings must match the Tag values set on the buttons in the designer. A plain
         ' click on Save or Copy always uses BMP; the drop-down menus offer EMF.
         Select Case (e.Button.Tag)
