@@ -46,13 +46,13 @@ Public Class Factor
             Me.Comment = dataItem.Comment
 
             ' This assumes RecordSet has at least one record. If the last record has Days 12.7,
-            ' the start value is Int(12.7) + 1 = 13, then it is raised to one past any larger
-            ' integer day.
+            ' the start value is Int(12.7) + 1 = 13, then it is raised to one past any integer day
+            ' that would not fit.
             Dim days As Integer = CType(Int(bixpp.RecordSet(bixpp.RecordSet.Count - 1).Days + 1), Integer)
 
             Dim r As Record
             For Each r In bixpp.RecordSet
-                If Int(r.Days) > days Then
+                If Int(r.Days) >= days Then
                     days = CInt(Int(r.Days)) + 1
                 End If
             Next
