@@ -1,9 +1,9 @@
 // Stands in for the 3D chart ActiveX control (coclass CybeTix.Chart3DClass) that AxCybeTix.AxChart3D
 // hosts. It keeps the elevation grid the program sets (ChartGroups(1).ElevationData.RowCount,
 // .ColumnCount, .Value(row, column)) and the chart area's axes, and draws the grid as a wireframe
-// seen from its current rotation and elevation, NaN cells left out as holes. ActionMaps keep their entries, and CallAction
-// applies the mapped action (rotate, scale, translate, reset) to that view. Members nothing
-// calls throw NotSupportedException.
+// seen from its current rotation and elevation, NaN cells left out as holes. ActionMaps keep
+// their entries, and CallAction applies the mapped action (rotate, scale, translate, reset) to
+// that view. Members nothing calls throw NotSupportedException.
 using System;
 using System.Collections.Generic;
 using System.Drawing;
@@ -181,21 +181,22 @@ namespace Stubs.ActiveX
             using (Pen pen = new Pen(Color.Blue))
             {
                 // A NaN cell is a hole: the lines through it stop on each side.
-                Action<IEnumerable<int>, Func<int, int>, Func<int, int>> drawLine = (steps, rowOf, colOf) =>
+                Action<List<PointF>> flush = run => { if (run.Count > 1) g.DrawLines(pen, run.ToArray()); run.Clear(); };
+                Action<IEnumerable<Point>> drawLine = cells =>
                 {
                     var run = new List<PointF>();
-                    foreach (int k in steps.Concat(new[] { -1 }))
+                    foreach (Point c in cells)
                     {
-                        double v = k < 0 ? double.NaN : data.Cells[rowOf(k), colOf(k)];
-                        if (!double.IsNaN(v)) { run.Add(at(xOf(colOf(k), cols), xOf(rowOf(k), rows), zOf(v))); continue; }
-                        if (run.Count > 1) g.DrawLines(pen, run.ToArray());
-                        run.Clear();
+                        double v = data.Cells[c.Y, c.X];
+                        if (double.IsNaN(v)) flush(run);
+                        else run.Add(at(xOf(c.X, cols), xOf(c.Y, rows), zOf(v)));
                     }
+                    flush(run);
                 };
                 for (int i = 0; i < rows; i++)
-                    drawLine(Enumerable.Range(0, cols), j => i, j => j);
+                    drawLine(Enumerable.Range(0, cols).Select(j => new Point(j, i)));
                 for (int j = 0; j < cols; j++)
-                    drawLine(Enumerable.Range(0, rows), i => i, i => j);
+                    drawLine(Enumerable.Range(0, rows).Select(i => new Point(j, i)));
             }
         }
 
